@@ -1,0 +1,269 @@
+Imports System.Text.RegularExpressions
+Imports RenleTro.RFID.EPCglobal
+Imports RenleTro.CabineTRACK.Lordezo
+Imports RenleTro.CabineTRACK.CALVENEX
+Imports RenleTro.RFID.ThingMagic
+Imports RenleTro.Windows.Forms
+Imports RenleTro
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+#Region "Base Form Overrides"
+    ''' <summary>
+    ''' Setup order matters: the tag manager is built from the shift manager, and every handler is
+    ''' attached before its object's Connect call.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        MyBase.OnLoad(e)
+
+        ' Maximize and lock window
+        MaximizedLockedFormState(Me)
+        AddControlAdornerToAll(Me)
+        AddPromptToAll(Me, New ControlPrompter(Me.Text, "", GetPromptOptions(GetPromptStyle(GetPromptTheme(PromptThemes.Standard)))))
+
+        ResetLoggers()
+        AddLogger(InitializeLogger(Logger.LogLevel.Trace))
+
+        ' Initialize form validaton
+        _formValidator = GetNewFormValidator()
+        AddControlValidatedEventDelegate(_formValidator, AddressOf OnControlValidated)
+
+        ' ValidateItemNum looks the item up through _hostControl, which is only assigned further
+        ' down in this method.
+        AddValidatedItemNumberControl(_formValidator, InputTextBox, Nothing, AddressOf ValidateItemNum, True)
+        AddValidatedTextControl(_formValidator, TagIdTextBox, Nothing, "", True)
+        ' The count field is numeric, with 1 and 999 as its bounds.
+        AddValidatedNumericControl(_formValidator, CountTextBox, 1, 1, 999, True, True)
+
+        ' Clear labels and reset status
+        SetLabel(NextTagIdValueLabel, Nothing)
+        SetLabel(CountLabel, Nothing)
+        SetLabel(CountLabel2, Nothing)
+        SetLabel(ItemNameLabel, Nothing)
+        SetLabel(ItemNumLabel, Nothing)
+        SetLabel(DescriptionLabel, Nothing)
+        UpdateControlStates()
+        RefreshReaderInfo()
+        RefreshReaderStatus()
+
+        ' Closing and tab switching are blocked whenever this is not Idle.
+        _runMode = RunModes.Idle
+
+        ' Backgrounds
+        ActiveLabelBackgroundColor()
+
+        ' Set the title
+        SetSystemTitle()
+
+        ' Set up shift manager
+        _shiftManager = ShiftManagerFactory.DefaultManager(My.Settings.RFIDItemBaseRecord, My.Settings.RFIDUserRecord, My.Settings.RFIDShiftRecord)
+
+        ' Be informed when the shift changes
+        AddHandler _shiftManager.OnShiftChange, AddressOf OnShiftChanged
+
+        ' Create the Tag Manager
+        _tagManager = TagManagerFactory.DefaultManager(_shiftManager)
+        UpdateShiftStatus()
+
+        ' 1000 ms, so the timer ticks once per second.
+        InitializeTimer(InventoryColorUpdateTimer, 1000)
+
+        _hostControl = HostControlFactory.DefaultControl(My.Settings.RFIDHostRecord, My.Settings.RFIDAntennaRecord, My.Settings.RFIDFacilityRecord)
+        AddHandler _hostControl.OnConnectionStatusChanged, AddressOf OnHostConnectionChanged
+        AddHandler _hostControl.OnTagObservationSentToHost, AddressOf OnTagObservationSent
+        AddHandler _hostControl.OnTagObservationStored, AddressOf OnTagObservationStored
+        ' Handlers are attached first so the first connection status change reaches this form.
+        _hostControl.Connect()
+
+        SetHostConnection(_hostControl, False, False, True)
+
+        ' Configure Reader
+        _reader = ReaderControlFactory.CreateM5eReader()
+        AddHandler _reader.OnConnectionStatusChanged, AddressOf OnReaderConnectionChanged
+        AddHandler _reader.OnReaderInformationChange, AddressOf OnReaderInformationChanged
+        AddHandler _reader.OnStatusChange, AddressOf OnReaderStatusChanged
+        AddHandler _reader.OnRFIDTagsRead, AddressOf OnRfidTagsRead
+        AddHandler _reader.OnTagWriteResponse, AddressOf OnTagWriteResponse
+        ' Reader settings are applied before Connect.
+        _reader.EPCTagDataStandard96 = My.Settings.EPCTagDataStandard96
+        _reader.Antenna = CType(My.Settings.Antenna, RenleTro.RFID.ThingMagic.Antennas)
+        _reader.TwoWayRadio = My.Settings.TwoWayRadio
+        ' Handlers are attached first so connection and information changes raised while
+        ' connecting are seen.
+        _reader.Connect()
+
+    End Sub
+
+    ''' <summary>
+    ''' Closing is refused while an activity runs: the message offers only OK, and the running
+    ''' activity's tab is brought forward.
+    ''' </summary>
+    Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
+        MyBase.OnClosing(e)
+
+        If _runMode <> RunModes.Idle Then
+            Dim sMsg As String
+            Dim sActivity As String = If(_runMode = RunModes.TagInitialization, RMT_TagInit, RMT_ReadTags)
+            sMsg = MsgbConfirmAppClose & sActivity
+            Dim result As DialogResult = MessageBox.Show(sMsg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+
+            ' Idle never reaches this point because of the check above.
+            Select Case _runMode
+                Case RunModes.Idle
+                Case RunModes.TagInitialization
+                    ModeTabs.SelectedTab = TagInitializationTab
+                Case RunModes.ReadTags
+                    ModeTabs.SelectedTab = ReadTagsTab
+            End Select
+
+            ' Cancel closing event
+            e.Cancel = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Handlers are removed so host events raised after close no longer reach this form.
+    ''' </summary>
+    Protected Overrides Sub OnClosed(ByVal e As System.EventArgs)
+        MyBase.OnClosed(e)
+
+        If _reader IsNot Nothing Then
+            CloseM5eReader(_reader)
+        End If
+
+        If _hostControl IsNot Nothing Then
+            SetHostConnection(_hostControl, False, False, False)
+            RemoveHandler _hostControl.OnTagObservationSentToHost, AddressOf OnTagObservationSent
+            RemoveHandler _hostControl.OnTagObservationStored, AddressOf OnTagObservationStored
+            Dim bLogOutOnDisconnect As Boolean = _hostControl.Setting(SettingNames.LogOutOnDisconnect)
+
+            RemoveHandler _hostControl.OnConnectionStatusChanged, AddressOf OnHostConnectionChanged
+        End If
+
+        UninitializeLogger(Me)
+    End Sub
+#End Region
+
+#Region "Status Properties"
+    Private ReadOnly Property IsReaderAvailable() As Boolean
+        Get
+            If _reader Is Nothing Then
+                Return False
+            End If
+            ' A missing reader counts as unavailable without checking the connection.
+            Return ValidConnection(_reader)
+        End Get
+    End Property
+#End Region
+
+#Region "Top Level Controls"
+    Private Sub OnModeTabSelecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs)
+        ' This locks the tabs to the running activity.
+        If _runMode <> RunModes.Idle Then
+            ' Cancel any mode changes
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub OnModeTabSelected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs)
+        ' Entering initialization clears the previous item's input and unticks auto-read.
+        If e.TabPage Is TagInitializationTab Then
+            ' Clear item information
+            SetText(InputTextBox, Nothing)
+            SetLabel(DescriptionLabel, Nothing)
+            SetText(CountTextBox, Nothing)
+            SetChecked(AutoReadCheckBox, False)
+        End If
+    End Sub
+
+    Private Sub OnAutoReadCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        If IsChecked(AutoReadCheckBox) Then
+            ' A failed password check unticks the box, so alternate mode is set only after the
+            ' password is accepted.
+            If Not CheckPassword(My.Settings.AdminPassword) Then
+                SetChecked(AutoReadCheckBox, False)
+            Else
+                _isAlternateMode = True
+            End If
+        Else
+            _isAlternateMode = False
+        End If
+    End Sub
+
+    Private Sub OnPollTimerTick(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Nothing happens while the reader is unavailable; otherwise each tick advances the
+        ' current mode.
+        If Not IsReaderAvailable Then Exit Sub
+
+        Select Case _runMode
+            Case RunModes.Idle
+                PrepareInitialization()
+            Case RunModes.TagInitialization
+                SetReadingState(True)
+            Case RunModes.ReadTags
+                EnableControl(ActionButton, True)
+        End Select
+    End Sub
+
+    Private Sub OnReadTagsPollTick(ByVal sender As Object, ByVal e As System.EventArgs)
+        If _reader Is Nothing Then
+            Exit Sub
+        End If
+
+        ' The pending tag is shown only in initialization mode and only between runs.
+        If _runMode <> RunModes.TagInitialization Then
+            Exit Sub
+        End If
+
+        If _isRunning Then
+            Exit Sub
+        End If
+
+        ShowPendingTag(_tagManager.PendingTag)
+    End Sub
+#End Region
+
+#Region "Validation"
+    ''' <summary>
+    ''' Returns False for empty text, a failed host lookup, or a status byte of 0; otherwise it
+    ''' hands the status to the tag manager.
+    ''' </summary>
+    Protected Function ValidateItemNum(ByVal Ctrl As System.Windows.Forms.Control) As Boolean
+        SetLabel(DescriptionLabel, Nothing)
+        If String.IsNullOrEmpty(Ctrl.Text) Then
+            Return False
+        End If
+
+        ' Trimming happens after the emptiness check, so whitespace-only text is looked up as an
+        ' empty item number.
+        Dim sItemNum As String = Trim(Ctrl.Text)
+        Dim bytStatus As Byte
+        Dim recItem As RFIDItemBaseRecord = Nothing
+        bytStatus = 0
+        If Regex.IsMatch(sItemNum, "") Then
+            Dim bFound As Boolean = False
+            Dim dtLastRead As Date = Date.MinValue
+            If _hostControl.GetItemRecord(sItemNum, recItem, bytStatus, bFound, dtLastRead) Then
+                ' The description is shown even when the item is then rejected for status 0.
+                SetLabel(DescriptionLabel, recItem.Description)
+                If bytStatus = 0 Then
+                    Dim result As DialogResult = MessageBox.Show("", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Return False
+                End If
+                ' Only a non-zero status reaches the tag manager.
+                _tagManager.SetItemStatus(bytStatus)
+                Return True
+            End If
+            Return False
+        End If
+        Return False
+    End Function
+
+    Private Sub OnControlValidated(ByVal ctrl As System.Windows.Forms.Control, ByVal isValid As Boolean)
+        ' This is re-evaluated after every control validation, so the button follows both the form
+        ' state and the reader connection.
+        EnableControl(ActionButton, IsReaderAvailable AndAlso FormIsValid(_formValidator))
+    End Sub
+#End Region
+End Class

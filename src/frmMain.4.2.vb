@@ -1,0 +1,269 @@
+Imports RenleTro.Utility
+Imports FTD2XX_NET
+Imports RenleTro.CabineTRACK.Lordezo.Labels.CALVENEX
+Imports RenleTro.CabineTRACK.Lordezo.ThingMagic
+Partial Public Class frmMain
+    Inherits Form
+
+#Region "RFID Variables"
+#End Region
+
+#Region "Lordezo Master Variables"
+    Private _calvenex As RenleTro.CabineTRACK.CALVENEX.CALVENEX96
+#End Region
+
+#Region "Controls"
+#End Region
+
+#Region "Tag Initialization"
+
+    Private Sub PrepareInitialization()
+        If _runMode <> RunModes.Idle Then
+            Return
+        End If
+
+        _tagManager.ItemCode = InputTextBox.Text
+        _comment = TagIdTextBox.Text
+
+        ' A count that does not parse or is below 1 leaves the screen idle without starting a run.
+        If Not Integer.TryParse(Trim(CountTextBox.Text), _tagCount) Then
+            Return
+        End If
+
+        If _tagCount < 1 Then
+            Return
+        End If
+
+        ' The counter is reset so completion is measured for this run only.
+        _currentCount = 0
+        RefreshTagDisplay()
+
+        My.Settings.LastItemCode = InputTextBox.Text
+        ' Run mode is set before the reader starts so the poll timer stops starting and stopping
+        ' reads for the length of the run.
+        SetRunMode(RunModes.TagInitialization)
+        _reader.BeginInitialization()
+    End Sub
+
+    Private Sub SetReadingState(ByVal resetFields As Boolean)
+        ' Only an active initialization run is ended. Otherwise the call does nothing.
+        If _runMode <> RunModes.TagInitialization Then
+            Return
+        End If
+
+        NextTagIdValueLabel.Text = Nothing
+        SetRunMode(RunModes.Idle)
+
+        If resetFields Then
+            InputTextBox.Text = Nothing
+            DescriptionLabel.Text = Nothing
+            TagIdTextBox.Text = Nothing
+            CountTextBox.Text = ""
+            AutoReadCheckBox.Checked = False
+        End If
+
+        InputTextBox.Focus()
+    End Sub
+
+    Private Sub ShowPendingTag(ByVal tag As RenleTro.CabineTRACK.CALVENEX.CALVENEX96)
+        SetScanning(True)
+
+        ItemNameLabel.Text = ""
+        ItemNameLabel.ForeColor = Color.Green
+
+        ' The pending tag is kept until a successful write clears it.
+        _calvenex = tag
+
+        If Not _isAlternateMode Then
+            _reader.InitializeTag(1, tag)
+        Else
+            _reader.UpdateTag(1, tag)
+        End If
+    End Sub
+
+#End Region
+
+#Region "RF Events: Tag Observations Written"
+
+    Private Sub HandleTagRecord(ByVal e As WriteTagRecord)
+        If WriteSucceeded(e) Then
+
+            ' Alternate mode records a Ck_Touch observation. Otherwise the write is recorded as
+            ' Initializing.
+            If _isAlternateMode Then
+                SendObservation(DirectCast(e.Tag, RenleTro.CabineTRACK.CALVENEX.CALVENEX96), RenleTro.CabineTRACK.Lordezo.TagObservation.ObservationType.Ck_Touch)
+            Else
+                SendObservation(DirectCast(e.Tag, RenleTro.CabineTRACK.CALVENEX.CALVENEX96), RenleTro.CabineTRACK.Lordezo.TagObservation.ObservationType.Initializing)
+            End If
+
+            _currentCount = _currentCount + 1
+
+            If Not _isAlternateMode Then
+                Dim nextTag As RenleTro.CabineTRACK.CALVENEX.CALVENEX96 = _tagManager.NextTag
+            End If
+
+            ItemNameLabel.Text = ""
+            ItemNameLabel.ForeColor = Color.Green
+
+            CountLabel2.Text = LordezoSupport.CALVENEX.GetCodeFromEPC(e.Tag)
+
+            _calvenex = Nothing
+            RefreshTagDisplay()
+
+        Else
+
+            Select Case (e.resultStatus)
+
+                Case ResultStatus.FoundDifferent
+
+                Case ResultStatus.InitFailed
+
+                    If Not _isAlternateMode Then
+                        Dim nextTag As RenleTro.CabineTRACK.CALVENEX.CALVENEX96 = _tagManager.NextTag
+                    End If
+                    RefreshTagDisplay()
+            End Select
+
+            ItemNameLabel.Text = String.Format("", e.Message)
+            ItemNameLabel.ForeColor = Color.Red
+        End If
+
+        ' Scanning is switched off after both outcomes, before the completion check.
+        SetScanning(False)
+
+        ' The run ends only once successful writes reach the requested count. Failed writes leave
+        ' _currentCount unchanged, so the run continues until enough tags succeed. While _tagCount
+        ' is 0, no run is ended here.
+        If (_tagCount > 0) And ((_currentCount < _tagCount) = False) Then
+
+            SetReadingState(True)
+
+        End If
+
+    End Sub
+
+#End Region
+
+#Region "Polling"
+
+    ''' <summary>
+    ''' Each tick flips between Idle and ReadTags, so nearby tags are read for one tick and reading
+    ''' stops on the next. During tag initialization the tick only disables the button.
+    ''' </summary>
+    Private Sub OnPollTimerTick2(ByVal sender As Object, ByVal e As EventArgs)
+        If Not IsReaderAvailable Then
+            Return
+        End If
+
+        Select Case _runMode
+            Case RunModes.Idle
+                ShowIdleState()
+            Case RunModes.TagInitialization
+                ReadTagsStartStopButton.Enabled = False
+            Case RunModes.ReadTags
+                ShowReadTagsState()
+        End Select
+    End Sub
+
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+        InventoryListView.Items.Clear()
+        _elapsedSeconds = 0
+        ReadTagCountLabel.Text = _elapsedSeconds.ToString()
+    End Sub
+
+    Private Sub ShowIdleState()
+        If _runMode <> RunModes.Idle Then
+            Return
+        End If
+
+        SetRunMode(RunModes.ReadTags)
+        ' The color timer runs only while tags are being read.
+        InventoryColorUpdateTimer.Interval = 1000
+        InventoryColorUpdateTimer.Enabled = True
+        _reader.ReadTags(0)
+    End Sub
+
+    Private Sub ShowReadTagsState()
+        If _runMode <> RunModes.ReadTags Then
+            Return
+        End If
+
+        InventoryColorUpdateTimer.Enabled = False
+        _reader.StopReading(0)
+        SetRunMode(RunModes.Idle)
+    End Sub
+
+    Private Sub OnStopClick(ByVal sender As Object, ByVal e As EventArgs)
+        UpdateTagAges()
+    End Sub
+
+#End Region
+
+#Region "Options"
+
+    Private Sub OnOptionsClick(ByVal sender As Object, ByVal e As EventArgs)
+        If Not CheckPassword(My.Settings.OptionsPassword) Then
+            Return
+        End If
+
+        ' The second argument is True whenever a run or a read is in progress.
+        Using optionsForm As New frmOptions(_reader, (_runMode = RunModes.Idle) = False)
+            Dim oldTagPrefix As Byte
+            Dim oldHostPort As String
+            ' Settings are captured before the dialog so changes made in it can be detected
+            ' afterwards.
+            Dim oldPlantCode As Byte = My.Settings.PlantCode
+            Dim oldLineCode As Byte = My.Settings.LineCode
+            Dim oldTagVersion As Byte
+            Dim oldFirstShift, oldSecondShift, oldThirdShift As TimeSpan
+            Dim oldStationCode As Byte = My.Settings.StationCode
+
+            oldTagPrefix = My.Settings.TagPrefix
+            oldTagVersion = My.Settings.TagVersion
+            oldFirstShift = My.Settings.FirstShiftStart
+            oldSecondShift = My.Settings.SecondShiftStart
+            oldThirdShift = My.Settings.ThirdShiftStart
+            oldHostPort = My.Settings.HostControlPort
+
+            optionsForm.ShowDialog()
+
+            ' Outputs are set off before the old port is closed and reopened.
+            If My.Settings.HostControlPort <> oldHostPort Then
+                _hostControl.SetOutputs(False, False, False)
+                _hostControl.Close(0)
+                _hostControl.Open()
+            End If
+
+            ' TagManager is built from the ShiftManager, so a shift change rebuilds both. The
+            ' ElseIf rebuilds only TagManager when tag codes change, and the first branch already
+            ' covers code changes as well.
+            If My.Settings.FirstShiftStart <> oldFirstShift OrElse My.Settings.SecondShiftStart <> oldSecondShift OrElse My.Settings.ThirdShiftStart <> oldThirdShift Then
+                _shiftManager = New ShiftManager(My.Settings.FirstShiftStart, My.Settings.SecondShiftStart, My.Settings.ThirdShiftStart)
+                UpdateShiftStatus()
+                _tagManager = New TagManager(_shiftManager)
+            ElseIf My.Settings.PlantCode <> oldPlantCode OrElse My.Settings.LineCode <> oldLineCode OrElse My.Settings.StationCode <> oldStationCode OrElse My.Settings.TagPrefix <> oldTagPrefix OrElse My.Settings.TagVersion <> oldTagVersion Then
+                _tagManager = New TagManager(_shiftManager)
+            End If
+
+            ' A reader that is disconnected or on another port is closed here, and the next block
+            ' reopens it on the configured port. A reader that was not open is opened there as
+            ' well.
+            If _reader.IsOpen Then
+                If Not _reader.IsConnected OrElse _reader.PortName <> My.Settings.ReaderPort Then
+                    _reader.Close(0)
+                End If
+            End If
+
+            If Not _reader.IsOpen Then
+                _reader.PortName = My.Settings.ReaderPort
+                _reader.Open()
+            End If
+
+            ' Read power is applied every time the dialog closes, whether or not it changed.
+            _reader.ReadPower = My.Settings.ReadPower
+        End Using
+    End Sub
+
+#End Region
+
+End Class

@@ -1,0 +1,201 @@
+Option Compare Text
+
+Partial Public Class frmOptions
+    Inherits System.Windows.Forms.Form
+
+#Region " Basic Options Validation "
+
+    ''' <summary>
+    ''' Checks stop at the first failure, so this order decides which page and field get focus.
+    ''' </summary>
+    Private Function ValidateInput() As Boolean
+
+        If Not _validator.IsValid(NameTextBox) Then
+
+            ' This check fails whichever button is pressed.
+            MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidHeaderLength_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidHeaderLength_Caption, MessageBoxButtons.YesNo, MessageBoxIcon.Error)
+            OptionsTree.SelectedNode = OptionsTree.Nodes("nodBasicOptions")
+            NameTextBox.Focus()
+            Return False
+
+        End If
+
+        If Not _validator.IsValid(CommentTextBox) Then
+
+            ' Answering Cancel skips this check and goes on to the next.
+            If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.OKCancel, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.Cancel Then
+                OptionsTree.SelectedNode = OptionsTree.Nodes("nodBasicOptions")
+                CommentTextBox.Focus()
+                Return False
+            End If
+
+        End If
+
+        ' Only index 0 is rejected here.
+        If CategoryComboBox.SelectedIndex = 0 Then
+
+            If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidTagTech_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.OKCancel, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly) <> Windows.Forms.DialogResult.Cancel Then
+                OptionsTree.SelectedNode = OptionsTree.Nodes("nodTagOptions")
+                CategoryComboBox.Focus()
+                Return False
+            End If
+
+        End If
+
+        If DelimiterTextBox.Text.Trim() = "" Then
+
+            ' Answering No skips this check and goes on to the next.
+            If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidTagStart_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.YesNo, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.No Then
+                OptionsTree.SelectedNode = OptionsTree.Nodes("nodFileOptions")
+                DelimiterTextBox.Focus()
+                Return False
+            End If
+
+        End If
+
+        ' Compared case-insensitively under Option Compare Text.
+        If DelimiterTextBox.Text.Trim() <> _errorMessage Then
+
+            If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidTagLength_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.YesNo, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.No Then
+                OptionsTree.SelectedNode = OptionsTree.Nodes("nodFileOptions")
+                DelimiterTextBox.Focus()
+                Return False
+            End If
+
+        End If
+
+        Return True
+
+    End Function
+
+#End Region
+
+#Region " Application Settings "
+
+    Private Sub SaveSettings()
+
+        My.Settings.TagStart = NameTextBox.Text
+        My.Settings.TagMaximum = EmailTextBox.Text
+        My.Settings.TagTechnology = CByte(CategoryComboBox.SelectedIndex)
+        ' CInt and CLng throw on text that is not a number in range, and CByte needs an index from
+        ' 0 to 255.
+        My.Settings.TagMinimum = CInt(LimitTextBox2.Text)
+        My.Settings.TagPrefix = CInt(CommentTextBox.Text)
+        ' Only the time of day is stored; the picker's date part is dropped.
+        My.Settings.SetDateFormatOnExistingFile = RoundTimeSpan(DueDatePicker.Value.TimeOfDay)
+        My.Settings.DecommissionDate = RoundTimeSpan(EndDatePicker.Value.TimeOfDay)
+        My.Settings.ExpirationDate = RoundTimeSpan(StartDatePicker.Value.TimeOfDay)
+        My.Settings.AutoConnect = GroupComboBox.Text
+        My.Settings.StaticDossierID = CLng(LimitTextBox.Text)
+        My.Settings.FileHeader = DelimiterTextBox.Text.Trim()
+        ' Without Save the values last only for this session.
+        My.Settings.Save()
+
+    End Sub
+
+#End Region
+
+    Private Sub ShowPage(node As TreeNode)
+        If node Is Nothing Then
+            Return
+        End If
+
+        ' Node names map to panel names by swapping the three-letter prefix, so "nodFileOptions"
+        ' finds "pnlFileOptions". A node name shorter than three characters makes Substring throw.
+        Dim panel As Panel = TryCast(FindControlByName(FooterPanel, "pnl" & node.Name.Substring(3)), Panel)
+        ShowPage(panel, node)
+    End Sub
+
+    Private Sub ShowPage(panel As Panel, Optional node As TreeNode = Nothing)
+        If panel Is Nothing Then
+            Return
+        End If
+
+        ' Reselecting the visible panel does nothing, and the header keeps its text.
+        If Not panel.Equals(_activePanel) Then
+            If _activePanel IsNot Nothing Then
+                ' Hide the old panel before showing the new one so only one page is visible in the
+                ' footer area.
+                _activePanel.Hide()
+            End If
+
+            panel.Show()
+            _activePanel = panel
+
+            If node Is Nothing Then
+                node = FindNodeInTree(OptionsTree, GetPanelName(panel))
+            End If
+
+            If node IsNot Nothing Then
+                HeaderLabel.Text = node.Text & " Options"
+            Else
+                ' Used when no tree node matches the panel's name.
+                HeaderLabel.Text = "Options"
+            End If
+        End If
+    End Sub
+
+    'Recursively travels the entire control tree, trying to find
+    'a control with the specific LookForName property
+    Private Function FindControlByName(c As Control, LookForName As String) As Control
+        For Each tmp As Control In c.Controls
+            ' Option Compare Text makes this match case-insensitive. All direct children are
+            ' checked before recursing, so a shallow match wins over a deeper one.
+            If tmp.Name = LookForName Then
+                Return (tmp)
+            End If
+        Next
+
+        For Each tmp As Control In c.Controls
+            Dim sTmp As Control = FindControlByName(tmp, LookForName)
+            If sTmp IsNot Nothing Then
+                Return (sTmp)
+            End If
+        Next
+
+        Return Nothing
+    End Function
+
+    'Recursively travels the entire TreeView, trying to find
+    'a node with the specific LookForText name
+    Private Function FindNodeInTree(tv As TreeView, LookForText As String) As TreeNode
+        If tv Is Nothing Then
+            Return Nothing
+        End If
+
+        Return FindNodeInNodes(tv.Nodes, LookForText)
+    End Function
+
+    'Recursively travels a TreeNode's children, trying to find
+    'a node with the specific LookForText name
+    Private Function FindNodeInNodes(trc As TreeNodeCollection, LookForText As String) As TreeNode
+        If trc Is Nothing Then
+            Return Nothing
+        End If
+
+        For Each node As TreeNode In trc
+            ' Case-insensitive under Option Compare Text. Siblings are checked before descending,
+            ' so the shallowest match is returned.
+            If node.Name = LookForText Then
+                Return (node)
+            End If
+        Next
+
+        For Each node As TreeNode In trc
+            If node.Nodes IsNot Nothing Then
+                Dim tvn As TreeNode = FindNodeInNodes(node.Nodes, LookForText)
+                If tvn IsNot Nothing Then
+                    Return (tvn)
+                End If
+            End If
+        Next
+
+        Return Nothing
+    End Function
+
+    Private Function GetPanelName(panel As Panel) As String
+        ' Inverse of the mapping in ShowPage(node), so "pnlTagOptions" gives "nodTagOptions".
+        Return "nod" & panel.Name.Substring(3)
+    End Function
+
+End Class
