@@ -1592,7 +1592,7 @@ Public Class M5eControl
         End If
 
         '------------------------------------------------------------ 
-        mWriteTagMgr.Add(TagRec.GetEPCString, _
+        mWriteTagMgr.Add(TagRec.TIDAsString, _
                          TagRec)
         ' The return value is True when the tag was rejected, not when the write succeeded. The
         ' record is added whatever the outcome.

@@ -41,6 +41,9 @@ Public Class ShiftManager
 
     Protected mShiftCheckTimer As New Timers.Timer
 
+    ' tags processed since the current shift started
+    Protected mReadCount As Integer
+
     Public Sub New()
         With mShiftCheckTimer
             .Enabled = True
@@ -81,6 +84,27 @@ Public Class ShiftManager
         Get
             Return mCurrentShiftNum
         End Get
+    End Property
+
+    ''' <summary>
+    ''' Current shift number, as the status strip shows it.
+    ''' </summary>
+    Public ReadOnly Property ShiftId() As Integer
+        Get
+            Return mCurrentShiftNum
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Tags processed in the current shift; a shift change sets it back to 0.
+    ''' </summary>
+    Public Property ReadCount() As Integer
+        Get
+            Return mReadCount
+        End Get
+        Set(ByVal value As Integer)
+            mReadCount = value
+        End Set
     End Property
 
     Public Sub Set3Shifts(ByVal StartTime1st As TimeSpan, _
@@ -237,6 +261,7 @@ Public Class ShiftManager
             ' and next values.
             If Now >= mNextStartShiftDateTime Then
                 UpdateCurrentAndNextShiftTimes()
+                mReadCount = 0
 
                 ' can call a event so program may check for shift change
                 RaiseEvent OnShiftChange(Me)

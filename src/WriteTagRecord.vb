@@ -3,20 +3,22 @@ Imports RenleTro.RFID.EPCglobal.TDS
 Public Class WriteTagRecord
     Public Enum TagError
         None
-        Success
-        NewTagError
-        MultiTagError
-        AlreadyVerified
+        NoTagError
+        WriteMisMatch
+        MultipleTagsFound
+        VerificationFailed
+        TagRemoved
     End Enum
 
     Public Enum TagStatus
         None
-        Read
-        WriteError
-        WriteSuccess
-        Verified
-        AlreadyCALVENEXTag
-        NotCALVENEXTag
+        NotWritten
+        WriteFailed
+        Written
+        PassedVerification
+        AlreadyExists
+        NotWritable
+        FailedVerification
         Visibility
         Expired
     End Enum
@@ -36,13 +38,13 @@ Public Class WriteTagRecord
 
     ' Code for the Writer, read the Tag for default
     Public Sub New()
-        ' No TID is stored, so TIDAsString and TIDAsBytes return Nothing for this record.
+        ' No TID is stored, so TIDAsString and TagID return Nothing for this record.
         _status = TagStatus.None
         _originaltag = Nothing
         _newtag = Nothing
         _firstseen = Now
         _lastseen = Now
-        _status = TagStatus.Read
+        _status = TagStatus.NotWritten
     End Sub
 
     ' Code for ReadFromTag() when different condition
@@ -56,14 +58,14 @@ Public Class WriteTagRecord
 
     ' Code for ReadFromFile()
     Public Sub New(ByVal OriginalTag As EPCEncoding, ByVal TagTID As UInt16())
-        ' ErrorCode stays None, so IsSuccess is False until a caller sets it to Success.
+        ' Status stays NotWritten, so IsSuccess is False until the write is verified.
         _status = TagStatus.None
         _originaltag = OriginalTag.Clone
         _tid = Utility.ArrayEx.Clone(TagTID)
         _newtag = Nothing
         _firstseen = Now
         _lastseen = Now
-        _status = TagStatus.Read
+        _status = TagStatus.NotWritten
     End Sub
 
     ' Code for ReadFromTag(). NewTag should never be NULL.
@@ -74,7 +76,7 @@ Public Class WriteTagRecord
         _newtag = NewTag.Clone
         _firstseen = Now
         _lastseen = Now
-        _status = TagStatus.Read
+        _status = TagStatus.NotWritten
     End Sub
 
     Public Sub Update(ByVal NewStatus As TagStatus)
@@ -84,9 +86,8 @@ Public Class WriteTagRecord
     End Sub
     Public ReadOnly Property IsSuccess() As Boolean
         Get
-            ' Both checks must pass, so setting Status to WriteSuccess alone is not enough;
-            ' ErrorCode must also be set to Success.
-            Return _status = TagStatus.WriteSuccess And _lasterror = TagError.Success
+            ' Both checks must pass: the write was verified and no error was recorded.
+            Return _status = TagStatus.PassedVerification And _lasterror = TagError.None
         End Get
     End Property
 
@@ -131,7 +132,7 @@ Public Class WriteTagRecord
         End Set
     End Property
 
-    Public Property LastError() As String
+    Public Property ErrorString() As String
         Get
             Return _lasterrorreason
         End Get
@@ -148,13 +149,13 @@ Public Class WriteTagRecord
 
     Public ReadOnly Property TIDAsString() As String
         Get
-            ' An empty TID also yields Nothing here, while TIDAsBytes checks only for Nothing.
+            ' An empty TID also yields Nothing here, while TagID checks only for Nothing.
             If _tid Is Nothing OrElse _tid.Length = 0 Then Return Nothing
             Return Utility.ArrayEx.AsString(_tid, "", "")
         End Get
     End Property
 
-    Public ReadOnly Property TIDAsBytes() As Byte()
+    Public ReadOnly Property TagID() As Byte()
         Get
             If _tid Is Nothing Then Return Nothing
             Dim wr As New Utility.ByteWriter
@@ -166,10 +167,29 @@ Public Class WriteTagRecord
     ''' <summary>
     ''' Nothing when the record was built without a new encoding.
     ''' </summary>
-    Public ReadOnly Property NewTag() As EPCEncoding
+    Public ReadOnly Property EPCEncoding() As EPCEncoding
         Get
             Return _newtag
         End Get
     End Property
 
+    ''' <summary>
+    ''' The EPC the tag held when it was first seen, as hex digits.
+    ''' </summary>
+    Public Function GetEPCString() As String
+        If _originaltag Is Nothing Then Return Nothing
+        Return _originaltag.ToString()
+    End Function
+
+End Class
+
+''' <summary>
+''' The write records of a run, by the TID of their tag.
+''' </summary>
+Public Class WriteTagManager
+    Inherits Dictionary(Of String, WriteTagRecord)
+
+    Public Sub Update(ByVal TagRec As WriteTagRecord)
+        Me.Item(TagRec.TIDAsString) = TagRec
+    End Sub
 End Class

@@ -17,13 +17,17 @@ Partial Public Class frmMain
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         MyBase.OnLoad(e)
 
+        UpgradeMySettings()
+        RestoreWindowState()
+
         ' Maximize and lock window
         MaximizedLockedFormState(Me)
         AddControlAdornerToAll(Me)
         AddPromptToAll(Me, New ControlPrompter(Me.Text, "", GetPromptOptions(GetPromptStyle(GetPromptTheme(PromptThemes.Standard)))))
 
         ResetLoggers()
-        AddLogger(InitializeLogger(Logger.LogLevel.Trace))
+        logger = InitializeLogger(Logger.LogLevel.Trace)
+        AddLogger(logger)
 
         ' Initialize form validaton
         _formValidator = GetNewFormValidator()
@@ -57,41 +61,43 @@ Partial Public Class frmMain
         SetSystemTitle()
 
         ' Set up shift manager
-        _shiftManager = ShiftManagerFactory.DefaultManager(My.Settings.RFIDItemBaseRecord, My.Settings.RFIDUserRecord, My.Settings.RFIDShiftRecord)
+        _shiftManager = New ShiftManager(My.Settings.Shift1StartTime, My.Settings.Shift2StartTime, My.Settings.Shift3StartTime)
 
         ' Be informed when the shift changes
         AddHandler _shiftManager.OnShiftChange, AddressOf OnShiftChanged
 
         ' Create the Tag Manager
-        _tagManager = TagManagerFactory.DefaultManager(_shiftManager)
+        _tagManager = New TagManager(_shiftManager)
         UpdateShiftStatus()
 
         ' 1000 ms, so the timer ticks once per second.
         InitializeTimer(InventoryColorUpdateTimer, 1000)
+        InitializeTimer(ReadTagsPollTimer, 250)
+        ReadTagsPollTimer.Start()
 
-        _hostControl = HostControlFactory.DefaultControl(My.Settings.RFIDHostRecord, My.Settings.RFIDAntennaRecord, My.Settings.RFIDFacilityRecord)
+        _hostControl = New HostControl(My.Settings.HostIPAdrs, My.Settings.HostPort, My.Settings.StationName)
         AddHandler _hostControl.OnConnectionStatusChanged, AddressOf OnHostConnectionChanged
         AddHandler _hostControl.OnTagObservationSentToHost, AddressOf OnTagObservationSent
         AddHandler _hostControl.OnTagObservationStored, AddressOf OnTagObservationStored
         ' Handlers are attached first so the first connection status change reaches this form.
         _hostControl.Connect()
 
-        SetHostConnection(_hostControl, False, False, True)
+        _hostControl.SetOutputs(False, False, True)
 
         ' Configure Reader
-        _reader = ReaderControlFactory.CreateM5eReader()
-        AddHandler _reader.OnConnectionStatusChanged, AddressOf OnReaderConnectionChanged
-        AddHandler _reader.OnReaderInformationChange, AddressOf OnReaderInformationChanged
-        AddHandler _reader.OnStatusChange, AddressOf OnReaderStatusChanged
-        AddHandler _reader.OnRFIDTagsRead, AddressOf OnRfidTagsRead
-        AddHandler _reader.OnTagWriteResponse, AddressOf OnTagWriteResponse
+        _reader = New M5eControl()
+        AddHandler _reader.ConnectionStatusChanged, AddressOf OnReaderConnectionChanged
+        AddHandler _reader.ReaderInformationChange, AddressOf OnReaderInformationChanged
+        AddHandler _reader.StatusChange, AddressOf OnReaderStatusChanged
+        AddHandler _reader.RFIDTagsRead, AddressOf OnRfidTagsRead
+        AddHandler _reader.TagWriteResponse, AddressOf OnTagWriteResponse
         ' Reader settings are applied before Connect.
-        _reader.EPCTagDataStandard96 = My.Settings.EPCTagDataStandard96
-        _reader.Antenna = CType(My.Settings.Antenna, RenleTro.RFID.ThingMagic.Antennas)
-        _reader.TwoWayRadio = My.Settings.TwoWayRadio
+        _reader.SerialNumber = My.Settings.RG900_SerialNumber
+        _reader.Antenna = CType(My.Settings.RG900_Antenna, RenleTro.RFID.ThingMagic.Antennas)
+        _reader.TxPower = My.Settings.RG900_TxPower_dBm
         ' Handlers are attached first so connection and information changes raised while
         ' connecting are seen.
-        _reader.Connect()
+        _reader.Open()
 
     End Sub
 
@@ -127,13 +133,14 @@ Partial Public Class frmMain
     ''' </summary>
     Protected Overrides Sub OnClosed(ByVal e As System.EventArgs)
         MyBase.OnClosed(e)
+        SaveWindowState()
 
         If _reader IsNot Nothing Then
-            CloseM5eReader(_reader)
+            _reader.Close(0)
         End If
 
         If _hostControl IsNot Nothing Then
-            SetHostConnection(_hostControl, False, False, False)
+            _hostControl.SetOutputs(False, False, False)
             RemoveHandler _hostControl.OnTagObservationSentToHost, AddressOf OnTagObservationSent
             RemoveHandler _hostControl.OnTagObservationStored, AddressOf OnTagObservationStored
             Dim bLogOutOnDisconnect As Boolean = _hostControl.Setting(SettingNames.LogOutOnDisconnect)
@@ -152,13 +159,13 @@ Partial Public Class frmMain
                 Return False
             End If
             ' A missing reader counts as unavailable without checking the connection.
-            Return ValidConnection(_reader)
+            Return _reader.IsConnected
         End Get
     End Property
 #End Region
 
 #Region "Top Level Controls"
-    Private Sub OnModeTabSelecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs)
+    Private Sub OnModeTabSelecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles ModeTabs.Selecting
         ' This locks the tabs to the running activity.
         If _runMode <> RunModes.Idle Then
             ' Cancel any mode changes
@@ -166,7 +173,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub OnModeTabSelected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs)
+    Private Sub OnModeTabSelected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles ModeTabs.Selected
         ' Entering initialization clears the previous item's input and unticks auto-read.
         If e.TabPage Is TagInitializationTab Then
             ' Clear item information
@@ -177,11 +184,11 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub OnAutoReadCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAutoReadCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoReadCheckBox.CheckedChanged
         If IsChecked(AutoReadCheckBox) Then
             ' A failed password check unticks the box, so alternate mode is set only after the
             ' password is accepted.
-            If Not CheckPassword(My.Settings.AdminPassword) Then
+            If Not CheckPassword(My.Settings.InstalledResourceCode) Then
                 SetChecked(AutoReadCheckBox, False)
             Else
                 _isAlternateMode = True
@@ -191,7 +198,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub OnPollTimerTick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPollTimerTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton.Click
         ' Nothing happens while the reader is unavailable; otherwise each tick advances the
         ' current mode.
         If Not IsReaderAvailable Then Exit Sub
@@ -206,7 +213,7 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    Private Sub OnReadTagsPollTick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnReadTagsPollTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadTagsPollTimer.Tick
         If _reader Is Nothing Then
             Exit Sub
         End If

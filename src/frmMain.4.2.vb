@@ -38,11 +38,11 @@ Partial Public Class frmMain
         _currentCount = 0
         RefreshTagDisplay()
 
-        My.Settings.LastItemCode = InputTextBox.Text
+        My.Settings.LastItemNumber = InputTextBox.Text
         ' Run mode is set before the reader starts so the poll timer stops starting and stopping
         ' reads for the length of the run.
         SetRunMode(RunModes.TagInitialization)
-        _reader.BeginInitialization()
+        _reader.ClearWriteTagBuffer()
     End Sub
 
     Private Sub SetReadingState(ByVal resetFields As Boolean)
@@ -52,6 +52,10 @@ Partial Public Class frmMain
         End If
 
         NextTagIdValueLabel.Text = Nothing
+        If _isRunning Then
+            _reader.StopWriteTag()
+            SetScanning(False)
+        End If
         SetRunMode(RunModes.Idle)
 
         If resetFields Then
@@ -71,13 +75,14 @@ Partial Public Class frmMain
         ItemNameLabel.Text = ""
         ItemNameLabel.ForeColor = Color.Green
 
-        ' The pending tag is kept until a successful write clears it.
+        ' The pending tag is kept until a successful write clears it. The write waits, with no
+        ' timeout, for a tag to come to the antenna.
         _calvenex = tag
 
         If Not _isAlternateMode Then
-            _reader.InitializeTag(1, tag)
+            _reader.StartWriteTag(System.Threading.Timeout.Infinite, tag)
         Else
-            _reader.UpdateTag(1, tag)
+            _reader.StartReWriteTag(System.Threading.Timeout.Infinite, tag)
         End If
     End Sub
 
@@ -86,14 +91,14 @@ Partial Public Class frmMain
 #Region "RF Events: Tag Observations Written"
 
     Private Sub HandleTagRecord(ByVal e As WriteTagRecord)
-        If WriteSucceeded(e) Then
+        If e.IsSuccess Then
 
             ' Alternate mode records a Ck_Touch observation. Otherwise the write is recorded as
             ' Initializing.
             If _isAlternateMode Then
-                SendObservation(DirectCast(e.Tag, RenleTro.CabineTRACK.CALVENEX.CALVENEX96), RenleTro.CabineTRACK.Lordezo.TagObservation.ObservationType.Ck_Touch)
+                SendObservation(DirectCast(e.EPCEncoding, RenleTro.CabineTRACK.CALVENEX.CALVENEX96), RenleTro.CabineTRACK.Lordezo.TagObservation.ObservationType.Ck_Touch)
             Else
-                SendObservation(DirectCast(e.Tag, RenleTro.CabineTRACK.CALVENEX.CALVENEX96), RenleTro.CabineTRACK.Lordezo.TagObservation.ObservationType.Initializing)
+                SendObservation(DirectCast(e.EPCEncoding, RenleTro.CabineTRACK.CALVENEX.CALVENEX96), RenleTro.CabineTRACK.Lordezo.TagObservation.ObservationType.Initializing)
             End If
 
             _currentCount = _currentCount + 1
@@ -105,18 +110,18 @@ Partial Public Class frmMain
             ItemNameLabel.Text = ""
             ItemNameLabel.ForeColor = Color.Green
 
-            CountLabel2.Text = LordezoSupport.CALVENEX.GetCodeFromEPC(e.Tag)
+            CountLabel2.Text = RenleTro.CabineTRACK.Lordezo.LordezoSupport.CALVENEX.GetCodeFromEPC(e.EPCEncoding)
 
             _calvenex = Nothing
             RefreshTagDisplay()
 
         Else
 
-            Select Case (e.resultStatus)
+            Select Case (e.Status)
 
-                Case ResultStatus.FoundDifferent
+                Case WriteTagRecord.TagStatus.NotWritable
 
-                Case ResultStatus.InitFailed
+                Case WriteTagRecord.TagStatus.FailedVerification
 
                     If Not _isAlternateMode Then
                         Dim nextTag As RenleTro.CabineTRACK.CALVENEX.CALVENEX96 = _tagManager.NextTag
@@ -124,7 +129,7 @@ Partial Public Class frmMain
                     RefreshTagDisplay()
             End Select
 
-            ItemNameLabel.Text = String.Format("", e.Message)
+            ItemNameLabel.Text = String.Format("{0}", e.ErrorString)
             ItemNameLabel.ForeColor = Color.Red
         End If
 
@@ -150,7 +155,7 @@ Partial Public Class frmMain
     ''' Each tick flips between Idle and ReadTags, so nearby tags are read for one tick and reading
     ''' stops on the next. During tag initialization the tick only disables the button.
     ''' </summary>
-    Private Sub OnPollTimerTick2(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPollTimerTick2(ByVal sender As Object, ByVal e As EventArgs) Handles ReadTagsStartStopButton.Click
         If Not IsReaderAvailable Then
             Return
         End If
@@ -165,7 +170,7 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles ClearInventoryButton.Click
         InventoryListView.Items.Clear()
         _elapsedSeconds = 0
         ReadTagCountLabel.Text = _elapsedSeconds.ToString()
@@ -180,7 +185,8 @@ Partial Public Class frmMain
         ' The color timer runs only while tags are being read.
         InventoryColorUpdateTimer.Interval = 1000
         InventoryColorUpdateTimer.Enabled = True
-        _reader.ReadTags(0)
+        ' Reading goes on, with no timeout, until the user stops it.
+        _reader.StartReadTag(System.Threading.Timeout.Infinite)
     End Sub
 
     Private Sub ShowReadTagsState()
@@ -189,11 +195,11 @@ Partial Public Class frmMain
         End If
 
         InventoryColorUpdateTimer.Enabled = False
-        _reader.StopReading(0)
+        _reader.StopReadTag()
         SetRunMode(RunModes.Idle)
     End Sub
 
-    Private Sub OnStopClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnStopClick(ByVal sender As Object, ByVal e As EventArgs) Handles InventoryColorUpdateTimer.Tick
         UpdateTagAges()
     End Sub
 
@@ -201,8 +207,8 @@ Partial Public Class frmMain
 
 #Region "Options"
 
-    Private Sub OnOptionsClick(ByVal sender As Object, ByVal e As EventArgs)
-        If Not CheckPassword(My.Settings.OptionsPassword) Then
+    Private Sub OnOptionsClick(ByVal sender As Object, ByVal e As EventArgs) Handles OptionsButton.Click
+        If Not CheckPassword(My.Settings.InstalledResourceCode) Then
             Return
         End If
 
@@ -212,23 +218,23 @@ Partial Public Class frmMain
             Dim oldHostPort As String
             ' Settings are captured before the dialog so changes made in it can be detected
             ' afterwards.
-            Dim oldPlantCode As Byte = My.Settings.PlantCode
-            Dim oldLineCode As Byte = My.Settings.LineCode
+            Dim oldPlantCode As Byte = My.Settings.CALVENEX96_PlantCode
+            Dim oldLineCode As Byte = My.Settings.CALVENEX96_MfrCode
             Dim oldTagVersion As Byte
             Dim oldFirstShift, oldSecondShift, oldThirdShift As TimeSpan
-            Dim oldStationCode As Byte = My.Settings.StationCode
+            Dim oldStationCode As Byte = My.Settings.CALVENEX96_StationId
 
-            oldTagPrefix = My.Settings.TagPrefix
-            oldTagVersion = My.Settings.TagVersion
-            oldFirstShift = My.Settings.FirstShiftStart
-            oldSecondShift = My.Settings.SecondShiftStart
-            oldThirdShift = My.Settings.ThirdShiftStart
-            oldHostPort = My.Settings.HostControlPort
+            oldTagPrefix = My.Settings.CALVENEX96_FilterValue
+            oldTagVersion = My.Settings.CALVENEX96_ProcCode
+            oldFirstShift = My.Settings.Shift1StartTime
+            oldSecondShift = My.Settings.Shift2StartTime
+            oldThirdShift = My.Settings.Shift3StartTime
+            oldHostPort = My.Settings.HostPort
 
             optionsForm.ShowDialog()
 
             ' Outputs are set off before the old port is closed and reopened.
-            If My.Settings.HostControlPort <> oldHostPort Then
+            If My.Settings.HostPort <> oldHostPort Then
                 _hostControl.SetOutputs(False, False, False)
                 _hostControl.Close(0)
                 _hostControl.Open()
@@ -237,11 +243,13 @@ Partial Public Class frmMain
             ' TagManager is built from the ShiftManager, so a shift change rebuilds both. The
             ' ElseIf rebuilds only TagManager when tag codes change, and the first branch already
             ' covers code changes as well.
-            If My.Settings.FirstShiftStart <> oldFirstShift OrElse My.Settings.SecondShiftStart <> oldSecondShift OrElse My.Settings.ThirdShiftStart <> oldThirdShift Then
-                _shiftManager = New ShiftManager(My.Settings.FirstShiftStart, My.Settings.SecondShiftStart, My.Settings.ThirdShiftStart)
+            If My.Settings.Shift1StartTime <> oldFirstShift OrElse My.Settings.Shift2StartTime <> oldSecondShift OrElse My.Settings.Shift3StartTime <> oldThirdShift Then
+                RemoveHandler _shiftManager.OnShiftChange, AddressOf OnShiftChanged
+                _shiftManager = New ShiftManager(My.Settings.Shift1StartTime, My.Settings.Shift2StartTime, My.Settings.Shift3StartTime)
+                AddHandler _shiftManager.OnShiftChange, AddressOf OnShiftChanged
                 UpdateShiftStatus()
                 _tagManager = New TagManager(_shiftManager)
-            ElseIf My.Settings.PlantCode <> oldPlantCode OrElse My.Settings.LineCode <> oldLineCode OrElse My.Settings.StationCode <> oldStationCode OrElse My.Settings.TagPrefix <> oldTagPrefix OrElse My.Settings.TagVersion <> oldTagVersion Then
+            ElseIf My.Settings.CALVENEX96_PlantCode <> oldPlantCode OrElse My.Settings.CALVENEX96_MfrCode <> oldLineCode OrElse My.Settings.CALVENEX96_StationId <> oldStationCode OrElse My.Settings.CALVENEX96_FilterValue <> oldTagPrefix OrElse My.Settings.CALVENEX96_ProcCode <> oldTagVersion Then
                 _tagManager = New TagManager(_shiftManager)
             End If
 
@@ -249,18 +257,18 @@ Partial Public Class frmMain
             ' reopens it on the configured port. A reader that was not open is opened there as
             ' well.
             If _reader.IsOpen Then
-                If Not _reader.IsConnected OrElse _reader.PortName <> My.Settings.ReaderPort Then
+                If Not _reader.IsConnected OrElse _reader.SerialNumber <> My.Settings.RG900_SerialNumber Then
                     _reader.Close(0)
                 End If
             End If
 
             If Not _reader.IsOpen Then
-                _reader.PortName = My.Settings.ReaderPort
+                _reader.SerialNumber = My.Settings.RG900_SerialNumber
                 _reader.Open()
             End If
 
             ' Read power is applied every time the dialog closes, whether or not it changed.
-            _reader.ReadPower = My.Settings.ReadPower
+            _reader.TxPower = My.Settings.RG900_TxPower_dBm
         End Using
     End Sub
 

@@ -16,6 +16,7 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Objects"
+    Private logger As RenleTro.Logger
 
 #End Region
 
@@ -26,20 +27,18 @@ Partial Public Class frmMain
     Private Sub SendObservation(ByVal tag As CALVENEX96, ByVal obsType As TagObservation.ObservationType)
         Dim observation As New TagObservation
         observation.Timestamp = Date.Now
-        observation.StationName = Configs.StationName
+        observation.StationName = My.Settings.StationName
         observation.Location = Nothing
         observation.LocationCode = Nothing
         observation.ObsType = obsType
-        ' CInt on the config entries throws if a value is not numeric. That exception is not
-        ' caught in this method and reaches the caller.
-        observation.ReaderId = CInt(ConfigDict.Item(Settings.ConstReaderID))
-        observation.Antenna = CInt(ConfigDict.Item(Settings.ConstAntenna))
+        observation.ReaderId = CInt(My.Settings.CALVENEX96_StationId)
+        observation.Antenna = CInt(My.Settings.RG900_Antenna)
         providers.AddTagData(observation, tag)
         observation.DefectCode = Nothing
         observation.UserId = Nothing
         observation.Comment = _comment
         ' Any nonzero read-only mode setting marks the observation as provider-based scrap.
-        observation.ProviderBasedScrap = CInt(ConfigDict.Item(Settings.ConstReadOnlyMode)) <> 0
+        observation.ProviderBasedScrap = My.Settings.ViewOnlyMode <> 0
         _hostControl.LogTagObservation(observation)
     End Sub 'SendObservation
 
@@ -53,7 +52,7 @@ Partial Public Class frmMain
 
         ' Computed before the Try so the action button below still gets a value when reading the
         ' current tag throws.
-        Dim [readOnly] As Boolean = CInt(ConfigDict.Item(Settings.ConstReadOnlyMode)) <> 0
+        Dim [readOnly] As Boolean = My.Settings.ViewOnlyMode <> 0
         Try
             Dim curTag As CALVENEX96 = _tagManager.CurUnknownTag
 
@@ -63,7 +62,7 @@ Partial Public Class frmMain
                 ' zero-padded, e.g. 255 becomes 00000000000000FF.
                 If _isAlternateMode Then strEPC = strEPC + " * Reader $" & curTag.ID.ID.ToString("X16")
                 NextTagIdValueLabel.Text = strEPC
-                [readOnly] = CInt(ConfigDict.Item(Settings.ConstReadOnlyMode)) <> 0
+                [readOnly] = My.Settings.ViewOnlyMode <> 0
             Else
                 NextTagIdValueLabel.Text = "No Tag ID"
             End If
@@ -226,7 +225,7 @@ Partial Public Class frmMain
                 ' Write results are handled only in Provider run mode while running. In every
                 ' other case they are dropped, and exceptions here are swallowed without logging.
                 Select Case _runMode
-                    Case RunModes.Provider
+                    Case RunModes.TagInitialization
                         If _isRunning = True Then
                             HandleTagRecord(e)
                         End If

@@ -109,7 +109,7 @@ Partial Public Class frmMain
 
     Private Sub ApplyHostSettings()
         ' The host is told whether tag reading is On and whether the reader is connected.
-        Me._hostControl.BeginControl((Me._runMode = RunModes.On), False, Me._reader.IsConnected)
+        Me._hostControl.BeginControl((Me._runMode = RunModes.ReadTags), False, Me._reader.IsConnected)
     End Sub
 
     Private Sub RefreshReaderStatus()
@@ -161,7 +161,7 @@ Partial Public Class frmMain
 
         If (Me._reader IsNot Nothing) Then
             connected = Me._reader.IsConnected
-            readerName = Me._reader.ReaderName
+            readerName = Me._reader.SerialNumber
         End If
 
         Me.ReaderNameLabel.Text = String.Format("Reader: {0}", readerName)
@@ -170,17 +170,17 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub UpdateControlStates()
-        Me.ActionButton.Text = If((Me._runMode = RunModes.Process), frmMain.Scan, frmMain.tx_ScanStart)
+        Me.ActionButton.Text = If((Me._runMode = RunModes.TagInitialization), frmMain.Scan, frmMain.tx_ScanStart)
         ' ActionButton and ReadTagsStartStopButton exclude each other: each is disabled in the
         ' other's run mode.
-        Me.ActionButton.Enabled = (Me._runMode <> RunModes.On AndAlso Me.IsReaderAvailable AndAlso Me._formValidator.IsValid)
+        Me.ActionButton.Enabled = (Me._runMode <> RunModes.ReadTags AndAlso Me.IsReaderAvailable AndAlso Me._formValidator.IsValid)
         ' Inputs can be edited only while Idle.
         Me.InputTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
         Me.TagIdTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
         Me.CountTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
         Me.ActionButton2.Enabled = (Me._runMode = RunModes.Idle AndAlso Not Me._isRunning)
-        Me.ReadTagsStartStopButton.Text = If((Me._runMode = RunModes.On), frmMain.Scan, frmMain.tx_ScanStart)
-        Me.ReadTagsStartStopButton.Enabled = (Me._runMode <> RunModes.Process AndAlso Me.IsReaderAvailable)
+        Me.ReadTagsStartStopButton.Text = If((Me._runMode = RunModes.ReadTags), frmMain.Scan, frmMain.tx_ScanStart)
+        Me.ReadTagsStartStopButton.Enabled = (Me._runMode <> RunModes.TagInitialization AndAlso Me.IsReaderAvailable)
     End Sub
 
     Private Sub CheckControlState()

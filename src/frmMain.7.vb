@@ -8,28 +8,47 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 
-#Region " Properties "
-    Protected Enum RunModes
-        Idle
-        TagInitialization
-        ReadTags
-    End Enum
+#Region " Messages "
+    Public Const Scan As String = "Stop"
+    Public Const tx_ScanStart As String = "Start"
+    Private Const MsgbConfirmAppClose As String = "The application can't be closed while this activity runs: "
+    Private Const RMT_TagInit As String = "Tag Initialization"
+    Private Const RMT_ReadTags As String = "Read Tags"
 #End Region
 
 
 #Region " Show, Close, Restore Routines "
     Protected Sub RestoreWindowState()
         ' An empty saved location keeps the form's default position.
-        If Not My.Settings.MainFormLocation.IsEmpty Then
-            Me.Location = My.Settings.MainFormLocation
+        If Not My.Settings.Location.IsEmpty Then
+            Me.Location = My.Settings.Location
         End If
 
-        Me.WindowState = My.Settings.MainFormWindowState
+        Me.WindowState = My.Settings.WindowState
     End Sub
 #End Region
 
 
 #Region " Helper Functions "
+    ''' <summary>
+    ''' Gives the labels that show values the background of an input field.
+    ''' </summary>
+    Private Sub ActiveLabelBackgroundColor()
+        For Each valueLabel As Label In New Label() {NextTagIdValueLabel, CountLabel2, ItemNameLabel, ItemNumLabel, DescriptionLabel, CountLabel}
+            valueLabel.BackColor = SystemColors.Window
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Shows the program and the station in the title bar.
+    ''' </summary>
+    Private Sub SetSystemTitle()
+        Me.Text = String.Format("Tag Initializer - {0}", My.Settings.StationName)
+    End Sub
+
+    ''' <summary>
+    ''' Asks for the password and compares its hash with t_password, a hash made by EncryptString.
+    ''' </summary>
     Private Function CheckPassword(ByVal t_password As String) As Boolean
         Dim confirmed As Boolean = False
         Dim password As frmEnterPassword = New frmEnterPassword
@@ -37,10 +56,10 @@ Partial Public Class frmMain
         Try
             ' A cancelled dialog returns False without any warning message.
             If password.ShowDialog() = DialogResult.OK Then
-                Dim t_passwordChallenge As String = Trim(password.GetPassword())
+                Dim t_passwordChallenge As String = EncryptString(Trim(password.GetPassword()))
 
-                ' The comparison ignores case, and the entry is trimmed first, so surrounding
-                ' spaces don't cause a rejection.
+                ' The entry is trimmed before it is hashed, so surrounding spaces don't cause a
+                ' rejection; the hashes are compared ignoring case.
                 If String.Compare(t_passwordChallenge, t_password, True) = 0 Then
                     confirmed = True
                 Else

@@ -1,5 +1,5 @@
-Imports NorthernApex.CabineTRACK.Primewood
-Imports NorthernApex.CabineTRACK.AWC
+Imports RenleTro.CabineTRACK.Lordezo
+Imports RenleTro.CabineTRACK.CALVENEX
 
 ''' <summary>
 ''' Main Form
@@ -15,7 +15,7 @@ Partial Public Class frmMain
     Private _isAlternateMode As Boolean
     Private _currentCount As Integer
     Private _elapsedSeconds As Integer
-    Private _awc As AWC96
+    Private _awc As CALVENEX96
 
     ''' <summary>
     ''' The debugger steps over this method instead of stopping in it.

@@ -1,10 +1,9 @@
-Imports NorthernApex
-Imports NorthernApex.RFID
+Imports RenleTro
+Imports RenleTro.RFID
 Imports System.ComponentModel
-Imports NorthernApex.CabineTRACK
-Imports NorthernApex.CabineTRACK.AWC
+Imports RenleTro.CabineTRACK
+Imports RenleTro.CabineTRACK.CALVENEX
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -33,8 +32,13 @@ Partial Public Class frmMain
         ReadTags = 2
     End Enum
 
-    Private _formValidator As NorthernApex.Windows.Forms.FormValidator
-    Private _reader As M5eReader.M5eControl
+    Private _formValidator As RenleTro.Windows.Forms.FormValidator
+    Private _reader As M5eControl
+
+    ''' <summary>
+    ''' Starts the next tag write while a run is on and no write is pending.
+    ''' </summary>
+    Private WithEvents ReadTagsPollTimer As New System.Windows.Forms.Timer()
 
     ''' <summary>
     ''' Starts as Idle until it is assigned, because a new Enum field holds 0.
@@ -53,7 +57,7 @@ Partial Public Class frmMain
     Private _previousReadCount As Integer
     Private _listItemCount As Integer
 
-    Private _awcTag As AWC.IAWCTag
+    Private _awcTag As CALVENEX96
 
     ''' <summary>
     ''' Keys stay sorted, so enumeration follows key order. Adding a key that is already present

@@ -49,14 +49,14 @@ Partial Public Class frmOptions
         Me.LoadSettingsIntoControls()
     End Sub
 
-    Private Sub OnSettingsTreeAfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub OnSettingsTreeAfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles OptionsTree.AfterSelect
         Me.ShowPage(e.Node)
     End Sub
 
-    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Trim(Me.CurrentPasswordTextBox.Text) = My.Settings.Password Then
+    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
+        If EncryptString(Trim(Me.CurrentPasswordTextBox.Text)) = My.Settings.InstalledResourceCode Then
             If Me.ColorTextBox.Text = Me.ConfirmPasswordTextBox.Text Then
-                My.Settings.Password = Trim(Me.ColorTextBox.Text)
+                My.Settings.InstalledResourceCode = EncryptString(Trim(Me.ColorTextBox.Text))
                 My.Settings.Save()
                 Me.CurrentPasswordTextBox.Text = Nothing
                 Me.ColorTextBox.Text = Nothing
@@ -69,13 +69,13 @@ Partial Public Class frmOptions
         End If
     End Sub
 
-    Private Sub RefreshApplyState(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RefreshApplyState(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
         Me.ApplyButton.Enabled = False
         Me.SaveTag()
         Me.ApplyButton.Enabled = True
     End Sub
 
-    Private Sub OnOkClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOkClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyButton2.Click
         If Me.ValidateInput() Then
             'Everything is OK, use the selected values.
             Me.SaveSettings()
@@ -83,7 +83,7 @@ Partial Public Class frmOptions
         End If
     End Sub
 
-    Private Sub OnCancelClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnCancelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 
@@ -92,18 +92,18 @@ Partial Public Class frmOptions
     End Sub
 
     Private Sub LoadSettingsIntoControls()
-        Me._validator.AddTextFunc(Me.NameTextBox, My.Settings.DefaultName)
-        Me.EmailTextBox.Text = My.Settings.Email
-        Me.CategoryComboBox.SelectedIndex = My.Settings.Category
-        Me.IntervalTextBox.Text = My.Settings.Interval.ToString()
-        Me._validator.AddNumberFunc(Me.LimitTextBox2, My.Settings.Limit2, 0UI, 65535UI, True, True)
-        Me._validator.AddNumberFunc(Me.CommentTextBox, My.Settings.Comment, 0UI, 65535UI, True, True)
-        Me.DueDatePicker.Value = Now.Date.AddDays(My.Settings.DueDays)
-        Me.EndDatePicker.Value = Now.Date.AddDays(My.Settings.EndDays)
-        Me.StartDatePicker.Value = Now.Date.AddDays(My.Settings.StartDays)
-        Me.GroupComboBox.SelectedIndex = Me.GroupComboBox.FindStringExact(My.Settings.Group)
-        Me._validator.AddNumberFunc(Me.LimitTextBox, My.Settings.Limit, 0, 0, 255, False, False)
-        Me._validator.AddTextFunc(Me.DelimiterTextBox, Trim(My.Settings.Delimiter))
+        Me._validator.AddTextFunc(Me.NameTextBox, My.Settings.HostIPAdrs)
+        Me.EmailTextBox.Text = My.Settings.StationName
+        Me.CategoryComboBox.SelectedIndex = My.Settings.CALVENEX96_FilterValue
+        Me.IntervalTextBox.Text = My.Settings.CALVENEX96_MfrCode.ToString()
+        Me._validator.AddNumberFunc(Me.LimitTextBox2, My.Settings.CALVENEX96_PlantCode, 0UI, 65535UI, True, True)
+        Me._validator.AddNumberFunc(Me.CommentTextBox, My.Settings.CALVENEX96_StationId, 0UI, 65535UI, True, True)
+        Me.DueDatePicker.Value = Now.Date.Add(My.Settings.Shift1StartTime)
+        Me.EndDatePicker.Value = Now.Date.Add(My.Settings.Shift2StartTime)
+        Me.StartDatePicker.Value = Now.Date.Add(My.Settings.Shift3StartTime)
+        Me.GroupComboBox.SelectedIndex = Me.GroupComboBox.FindStringExact(My.Settings.RG900_SerialNumber)
+        Me._validator.AddNumberFunc(Me.LimitTextBox, My.Settings.RG900_TxPower_dBm, 0, 0, 255, False, False)
+        Me._validator.AddTextFunc(Me.DelimiterTextBox, Trim(My.Settings.HostDBConnectionString))
         Me._errorMessage = Trim(Me.DelimiterTextBox.Text)
     End Sub
 End Class

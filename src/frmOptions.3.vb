@@ -74,23 +74,44 @@ Partial Public Class frmOptions
 
     Private Sub SaveSettings()
 
-        My.Settings.TagStart = NameTextBox.Text
-        My.Settings.TagMaximum = EmailTextBox.Text
-        My.Settings.TagTechnology = CByte(CategoryComboBox.SelectedIndex)
+        My.Settings.HostIPAdrs = NameTextBox.Text
+        My.Settings.StationName = EmailTextBox.Text
+        My.Settings.CALVENEX96_FilterValue = CByte(CategoryComboBox.SelectedIndex)
         ' CInt and CLng throw on text that is not a number in range, and CByte needs an index from
         ' 0 to 255.
-        My.Settings.TagMinimum = CInt(LimitTextBox2.Text)
-        My.Settings.TagPrefix = CInt(CommentTextBox.Text)
+        My.Settings.CALVENEX96_PlantCode = CInt(LimitTextBox2.Text)
+        My.Settings.CALVENEX96_StationId = CInt(CommentTextBox.Text)
         ' Only the time of day is stored; the picker's date part is dropped.
-        My.Settings.SetDateFormatOnExistingFile = RoundTimeSpan(DueDatePicker.Value.TimeOfDay)
-        My.Settings.DecommissionDate = RoundTimeSpan(EndDatePicker.Value.TimeOfDay)
-        My.Settings.ExpirationDate = RoundTimeSpan(StartDatePicker.Value.TimeOfDay)
-        My.Settings.AutoConnect = GroupComboBox.Text
-        My.Settings.StaticDossierID = CLng(LimitTextBox.Text)
-        My.Settings.FileHeader = DelimiterTextBox.Text.Trim()
+        My.Settings.Shift1StartTime = RoundTimeSpan(DueDatePicker.Value.TimeOfDay)
+        My.Settings.Shift2StartTime = RoundTimeSpan(EndDatePicker.Value.TimeOfDay)
+        My.Settings.Shift3StartTime = RoundTimeSpan(StartDatePicker.Value.TimeOfDay)
+        My.Settings.RG900_SerialNumber = GroupComboBox.Text
+        My.Settings.RG900_TxPower_dBm = CLng(LimitTextBox.Text)
+        My.Settings.HostDBConnectionString = DelimiterTextBox.Text.Trim()
         ' Without Save the values last only for this session.
         My.Settings.Save()
 
+    End Sub
+
+    ''' <summary>
+    ''' A shift start to the whole minute, as the pickers show it.
+    ''' </summary>
+    Private Shared Function RoundTimeSpan(ByVal value As TimeSpan) As TimeSpan
+        Return TimeSpan.FromMinutes(Math.Round(value.TotalMinutes))
+    End Function
+
+    ''' <summary>
+    ''' Tests the host database connection string in the field by opening a connection with it.
+    ''' </summary>
+    Private Sub SaveTag()
+        Try
+            Using connection As New System.Data.SqlClient.SqlConnection(DelimiterTextBox.Text.Trim())
+                connection.Open()
+            End Using
+            MessageBox.Show("The connection to the host database succeeded.", HeaderLabel.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, HeaderLabel.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
 #End Region

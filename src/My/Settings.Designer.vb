@@ -83,57 +83,57 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
-        Public Property AWC96_FilterValue() As Byte
+        Public Property CALVENEX96_FilterValue() As Byte
             Get
-                Return CType(Me("AWC96_FilterValue"),Byte)
+                Return CType(Me("CALVENEX96_FilterValue"),Byte)
             End Get
             Set
-                Me("AWC96_FilterValue") = value
+                Me("CALVENEX96_FilterValue") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
-        Public Property AWC96_ProcCode() As Byte
+        Public Property CALVENEX96_ProcCode() As Byte
             Get
-                Return CType(Me("AWC96_ProcCode"),Byte)
+                Return CType(Me("CALVENEX96_ProcCode"),Byte)
             End Get
             Set
-                Me("AWC96_ProcCode") = value
+                Me("CALVENEX96_ProcCode") = value
             End Set
         End Property
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("4")>  _
-        Public ReadOnly Property AWC96_MfrCode() As Byte
+         Global.System.Configuration.DefaultSettingValueAttribute("3")>  _
+        Public ReadOnly Property CALVENEX96_MfrCode() As Byte
             Get
-                Return CType(Me("AWC96_MfrCode"),Byte)
+                Return CType(Me("CALVENEX96_MfrCode"),Byte)
             End Get
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
-        Public Property AWC96_PlantCode() As Byte
+        Public Property CALVENEX96_PlantCode() As Byte
             Get
-                Return CType(Me("AWC96_PlantCode"),Byte)
+                Return CType(Me("CALVENEX96_PlantCode"),Byte)
             End Get
             Set
-                Me("AWC96_PlantCode") = value
+                Me("CALVENEX96_PlantCode") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
-        Public Property AWC96_StationId() As Byte
+        Public Property CALVENEX96_StationId() As Byte
             Get
-                Return CType(Me("AWC96_StationId"),Byte)
+                Return CType(Me("CALVENEX96_StationId"),Byte)
             End Get
             Set
-                Me("AWC96_StationId") = value
+                Me("CALVENEX96_StationId") = value
             End Set
         End Property
         
@@ -291,6 +291,56 @@ Namespace My
                 Me("ItemNumberFileLocation") = value
             End Set
         End Property
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property HostIPAdrs() As String
+            Get
+                Return CType(Me("HostIPAdrs"),String)
+            End Get
+            Set
+                Me("HostIPAdrs") = value
+            End Set
+        End Property
+
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("14220")>  _
+        Public Property HostPort() As Integer
+            Get
+                Return CType(Me("HostPort"),Integer)
+            End Get
+            Set
+                Me("HostPort") = value
+            End Set
+        End Property
+
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=192.168.51.160\SQLExpress;Initial Catalog=CabineTRACKWork;User Id=Cab"& _ 
+            "Track;Password=YOUR_PASSWORD")>  _
+        Public Property HostDBConnectionString() As String
+            Get
+                Return CType(Me("HostDBConnectionString"),String)
+            End Get
+            Set
+                Me("HostDBConnectionString") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property ViewOnlyMode() As Integer
+            Get
+                Return CType(Me("ViewOnlyMode"),Integer)
+            End Get
+            Set
+                Me("ViewOnlyMode") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
@@ -300,6 +350,22 @@ Namespace My
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
     Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.Tag_Initializer.My.MySettings
+            Get
+                Return Global.Tag_Initializer.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
+
+Namespace Global.App.Holders
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module SettingsModule
         
         <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
         Friend ReadOnly Property Settings() As Global.Tag_Initializer.My.MySettings

@@ -1,0 +1,16 @@
+Namespace My.Resources
+
+    ''' <summary>
+    ''' Messages of the options dialog's checks.
+    ''' </summary>
+    Friend Module Resources
+        Friend Const pnlBasicOptions_MessageBox_InvalidHeaderLength_Caption As String = "Host Address"
+        Friend Const pnlBasicOptions_MessageBox_InvalidHeaderLength_Text As String = "Enter the host's address."
+        Friend Const pnlBasicOptions_MessageBox_InvalidDossierID_Caption As String = "Invalid Setting"
+        Friend Const pnlBasicOptions_MessageBox_InvalidDossierID_Text As String = "The station id must be a number from 0 to 255."
+        Friend Const pnlBasicOptions_MessageBox_InvalidTagTech_Text As String = "Choose a filter value for the tags."
+        Friend Const pnlBasicOptions_MessageBox_InvalidTagStart_Text As String = "The host database connection string is empty. Enter it now?"
+        Friend Const pnlBasicOptions_MessageBox_InvalidTagLength_Text As String = "The host database connection string has changed. Check it again?"
+    End Module
+
+End Namespace
