@@ -250,10 +250,14 @@ Namespace RenleTro.CabineTRACK.Lordezo
             End Try
         End Function
 
-        ''' <summary>Assigns the next id, keeps the observation and appends one line to the observation log.</summary>
+        ''' <summary>Fills in the item from the EPC's item code when the caller left it empty, assigns the next id, keeps the observation and appends one line to the observation log.</summary>
         Public Sub LogTagObservation(ByVal obs As TagObservation)
             Dim id As Integer
             Dim connected As Boolean
+            Dim item As RFIDItemBaseRecord = Nothing
+            If String.IsNullOrEmpty(obs.ItemNumber) AndAlso GetRfidItemBaseByTagEpc(obs.EPC, item, False, Date.MaxValue) Then
+                obs.ItemNumber = item.ItemNumber
+            End If
             SyncLock _lock
                 _lastId += 1
                 id = _lastId

@@ -316,7 +316,7 @@ Namespace RenleTro.RFID.ThingMagic
         End Function
 
         Public Function GetTagsWithSerializedTID(ByRef TagCount As Byte, ByVal TimeOut As UShort) As Boolean
-            Return Inventory(TagCount)
+            Return Inventory(TagCount, TimeOut)
         End Function
 
         ' The TID words buffered are always the tag's whole TID; Address and WordCount are not used.
@@ -325,12 +325,16 @@ Namespace RenleTro.RFID.ThingMagic
             TagCount = 0
             If Not Ready() Then Return False
             If Bank <> C1G2.MemoryBank.TID Then Return Fail(ReaderCodeResponse.ERROR_INVALID_PARAMETER)
-            Return Inventory(TagCount)
+            Return Inventory(TagCount, TimeOut)
         End Function
 
-        Private Function Inventory(ByRef TagCount As Byte) As Boolean
+        ' An inventory round takes some time on the air: up to InventoryRound_ms of the timeout.
+        Private Const InventoryRound_ms As Integer = 25
+
+        Private Function Inventory(ByRef TagCount As Byte, ByVal TimeOut As UShort) As Boolean
             TagCount = 0
             If Not Ready() Then Return False
+            System.Threading.Thread.Sleep(Math.Min(CInt(TimeOut), InventoryRound_ms))
             SimulatedField.Sense()
             Dim found As List(Of SimulatedTag) = SimulatedField.Tags
             Dim rssi As SByte = CSByte(Math.Round(mTxPower_cdBm / 100.0) - 70)

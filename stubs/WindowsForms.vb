@@ -29,6 +29,7 @@ Namespace RenleTro.Windows.Forms
         End Class
 
         Private ReadOnly _rules As New Dictionary(Of Control, Rule)
+        Private ReadOnly _results As New Dictionary(Of Control, Boolean)
 
         Public Sub New()
         End Sub
@@ -68,12 +69,15 @@ Namespace RenleTro.Windows.Forms
             Register(ctrl, New Rule With {.Pattern = pattern, .Required = required})
         End Sub
 
-        ''' <summary>With a control, runs that control's rule (no rule: valid); without, runs all rules.</summary>
+        ''' <summary>With a control, runs that control's rule (no rule: valid); without, gives the last result of every
+        ''' rule, running those not run yet.</summary>
         Public Function IsValid(Optional ByVal ctrl As Control = Nothing) As Boolean
             If ctrl IsNot Nothing Then Return Check(ctrl)
             Dim ok As Boolean = True
             For Each c As Control In _rules.Keys.ToList()
-                ok = Check(c) AndAlso ok
+                Dim last As Boolean
+                If Not _results.TryGetValue(c, last) Then last = Check(c)
+                ok = last AndAlso ok
             Next
             Return ok
         End Function
@@ -103,6 +107,12 @@ Namespace RenleTro.Windows.Forms
         End Sub
 
         Private Function Check(ByVal ctrl As Control) As Boolean
+            Dim ok As Boolean = RunRule(ctrl)
+            If _rules.ContainsKey(ctrl) Then _results(ctrl) = ok
+            Return ok
+        End Function
+
+        Private Function RunRule(ByVal ctrl As Control) As Boolean
             Dim rule As Rule = Nothing
             If Not _rules.TryGetValue(ctrl, rule) Then Return True
             Dim text As String = If(ctrl.Text, "").Trim()

@@ -1,0 +1,30 @@
+Imports RenleTro.RFID.ThingMagic
+
+Public Class HostTests
+
+    <Fact>
+    Public Sub ItemsAreLookedUpOnTheHostAndEachWriteIsObserved()
+        Using window As New MainWindow()
+            Dim form = window.Form
+            window.EnterItem("Z9999999", "lot 4", "1")
+            Assert.False(form.ActionButton.Enabled)
+
+            Dim message = MainWindow.AnswerDialog(Sub() window.EnterItem("F6789012", "lot 4", "1"))
+            Assert.NotNull(message)
+            Assert.False(form.ActionButton.Enabled)
+
+            window.EnterItem("A1234567", "lot 4", "1")
+            Assert.NotEqual("", form.DescriptionLabel.Text)
+            Assert.True(form.ActionButton.Enabled)
+
+            form.ActionButton.PerformClick()
+            Dim tag = SimulatedField.AddTag("E200000000000001")
+            MainWindow.WaitUntil(Function() form.ActionButton.Text = Tag_Initializer.frmMain.tx_ScanStart)
+
+            Dim line = IO.File.ReadAllLines(window.ObservationLog).Single().Split(ControlChars.Tab)
+            Assert.Equal({"Initializing", "Station 7", tag.EPCString, "A1234567"}, {line(2), line(3), line(4), line(5)})
+            Assert.Equal("lot 4", line(8))
+        End Using
+    End Sub
+
+End Class
