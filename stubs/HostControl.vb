@@ -131,12 +131,16 @@ Namespace RenleTro.CabineTRACK.Lordezo
         End Property
 
         ''' <summary>The third output switches logging on; the first two are only kept.</summary>
+        ''' <summary>Sets the outputs (c: logging on) and reports the control's state to its listeners.</summary>
         Public Sub SetOutputs(ByVal a As Boolean, ByVal b As Boolean, ByVal c As Boolean)
+            Dim connected As Boolean
             SyncLock _lock
                 _outputA = a
                 _outputB = b
                 _loggingOn = c
+                connected = _connected
             End SyncLock
+            RaiseEvent OnConnectionStatusChanged(Me, connected)
         End Sub
 
         Public Sub BeginControl(ByVal tagReadingOn As Boolean, ByVal b As Boolean, ByVal readerConnected As Boolean)

@@ -6,6 +6,7 @@ Public Class HostTests
     Public Sub ItemsAreLookedUpOnTheHostAndEachWriteIsObserved()
         Using window As New MainWindow()
             Dim form = window.Form
+            Assert.Equal("Host logging: [On]", form.HostStatusLabel.Text)
             window.EnterItem("Z9999999", "lot 4", "1")
             Assert.False(form.ActionButton.Enabled)
 

@@ -15,18 +15,18 @@ Public Class MainWindow
     Public ReadOnly Form As frmMain
     Public ReadOnly ObservationLog As String = IO.Path.GetTempFileName()
 
-    Public Sub New()
+    Public Sub New(Optional ByVal readerSerial As String = Nothing)
         SimulatedField.Clear()
         Environment.SetEnvironmentVariable("TAGINIT_HOST_LOG", ObservationLog)
         Dim settings = Tag_Initializer.My.MySettings.Default
         settings.Reset()
         settings.SettingsUpgraded = True
-        settings.RG900_SerialNumber = SimulatedField.SerialNumber
+        settings.RG900_SerialNumber = If(readerSerial, SimulatedField.SerialNumber)
         settings.StationName = "Station 7"
         settings.InstalledResourceCode = EncryptString(Password)
         Form = New frmMain()
         Form.Show()
-        WaitUntil(Function() Form.ActionButton2 IsNot Nothing AndAlso Form.ReaderNameLabel.BackColor = Color.LightGreen)
+        If readerSerial Is Nothing Then WaitUntil(Function() Form.ReaderNameLabel.BackColor = Color.LightGreen)
     End Sub
 
     Public Shared Sub Pump(ByVal ms As Integer)
@@ -82,8 +82,20 @@ Public Class MainWindow
         Pump(50)
     End Sub
 
+    ''' <summary>
+    ''' Brings one blank tag to the antenna, waits until the run has written it, and takes it away.
+    ''' </summary>
+    Public Function WriteOneTag(ByVal tid As String) As SimulatedTag
+        Dim before As String = Form.CountLabel.Text
+        Dim tag = SimulatedField.AddTag(tid)
+        WaitUntil(Function() Form.CountLabel.Text <> before)
+        SimulatedField.RemoveTag(tag)
+        Return tag
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Form.ModeTabs.SelectedTab Is Form.ReadTagsTab AndAlso Form.ReadTagsStartStopButton.Text = frmMain.Scan Then
+        If Form.IsDisposed Then
+        ElseIf Form.ModeTabs.SelectedTab Is Form.ReadTagsTab AndAlso Form.ReadTagsStartStopButton.Text = frmMain.Scan Then
             Form.ReadTagsStartStopButton.PerformClick()
         ElseIf Form.ActionButton.Text = frmMain.Scan Then
             Form.ActionButton.PerformClick()

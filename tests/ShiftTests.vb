@@ -1,0 +1,55 @@
+Imports Tag_Initializer
+
+Public Class ShiftTests
+
+    Private Shared ReadOnly Day As New Date(2026, 3, 10)
+
+    Private Shared Function Current(ByVal manager As ShiftManager, ByVal at As Date) As Tuple(Of Date, Integer)
+        Dim start As Date, shift As Integer
+        manager.GetCurrentStartShiftDateTimeAndShift(at, start, shift)
+        Return Tuple.Create(start, shift)
+    End Function
+
+    Private Shared Function [Next](ByVal manager As ShiftManager, ByVal at As Date) As Tuple(Of Date, Integer)
+        Dim start As Date, shift As Integer
+        manager.GetNextStartShiftDateTimeAndShift(at, start, shift)
+        Return Tuple.Create(start, shift)
+    End Function
+
+    <Fact>
+    Public Sub TheNightShiftRunsPastMidnight()
+        Dim manager As New ShiftManager(New TimeSpan(7, 30, 0), New TimeSpan(17, 0, 0), New TimeSpan(23, 0, 0))
+        Assert.Equal(Tuple.Create(Day.AddDays(-1).AddHours(23), 3), Current(manager, Day.AddHours(3)))
+        Assert.Equal(Tuple.Create(Day.AddHours(7.5), 1), [Next](manager, Day.AddHours(3)))
+        Assert.Equal(Tuple.Create(Day.AddHours(23), 3), Current(manager, Day.AddHours(23.5)))
+        Assert.Equal(Tuple.Create(Day.AddDays(1).AddHours(7.5), 1), [Next](manager, Day.AddHours(23.5)))
+    End Sub
+
+    <Fact>
+    Public Sub ShiftsGivenOutOfOrderKeepTheirNumbers()
+        Dim manager As New ShiftManager(New TimeSpan(23, 0, 0), New TimeSpan(7, 30, 0), New TimeSpan(17, 0, 0))
+        Assert.Equal(Tuple.Create(Day.AddHours(7.5), 2), Current(manager, Day.AddHours(8)))
+        Assert.Equal(Tuple.Create(Day.AddHours(17), 3), [Next](manager, Day.AddHours(8)))
+        Assert.Equal(Tuple.Create(Day.AddDays(-1).AddHours(23), 1), Current(manager, Day.AddHours(1)))
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAndChangingTabsAreRefusedDuringARun()
+        Using window As New MainWindow()
+            Dim form = window.Form
+            window.EnterItem("A1234567", "lot 8", "2")
+            form.ActionButton.PerformClick()
+
+            Dim message = MainWindow.AnswerDialog(Sub() form.Close())
+            Assert.NotNull(message)
+            Assert.True(form.Visible)
+            form.ModeTabs.SelectedTab = form.ReadTagsTab
+            Assert.Same(form.TagInitializationTab, form.ModeTabs.SelectedTab)
+
+            form.ActionButton.PerformClick()
+            form.Close()
+            Assert.True(form.IsDisposed OrElse Not form.Visible)
+        End Using
+    End Sub
+
+End Class
