@@ -222,7 +222,7 @@ Partial Public Class frmMain
             If InvokeRequired Then
                 BeginInvoke(New M5eControl.TagWriteResponseDelegate(AddressOf OnTagWriteResponse), sender, e)
             Else
-                ' Write results are handled only in Provider run mode while running. In every
+                ' Write results are handled only in tag initialization mode while running. In every
                 ' other case they are dropped, and exceptions here are swallowed without logging.
                 Select Case _runMode
                     Case RunModes.TagInitialization

@@ -34,7 +34,7 @@ Public Class ShiftTests
     End Sub
 
     <Fact>
-    Public Sub ClosingAndChangingTabsAreRefusedDuringARun()
+    Public Sub ClosingAndTabsAreLockedDuringARunAndAnIdleCloseSavesTheWindow()
         Using window As New MainWindow()
             Dim form = window.Form
             window.EnterItem("A1234567", "lot 8", "2")
@@ -47,8 +47,13 @@ Public Class ShiftTests
             Assert.Same(form.TagInitializationTab, form.ModeTabs.SelectedTab)
 
             form.ActionButton.PerformClick()
+            Dim state = form.WindowState
+            Dim location = If(state = FormWindowState.Normal, form.Location, form.RestoreBounds.Location)
+            Tag_Initializer.My.MySettings.Default.Location = Point.Empty
             form.Close()
-            Assert.True(form.IsDisposed OrElse Not form.Visible)
+            Assert.True(form.IsDisposed)
+            Assert.Equal(location, Tag_Initializer.My.MySettings.Default.Location)
+            Assert.Equal(state, Tag_Initializer.My.MySettings.Default.WindowState)
         End Using
     End Sub
 
