@@ -221,22 +221,24 @@ Namespace RenleTro.CabineTRACK.Lordezo
                 Next
             End SyncLock
             If itemNumber IsNot Nothing Then Record = FindItem(itemNumber)
-
-            If Record Is Nothing Then
-                Dim code As UInteger
-                If Not TryGetItemCode(Epc, code) Then Return False
-                EnsureLoaded()
-                SyncLock _lock
-                    For Each rec As RFIDItemBaseRecord In _items.Values
-                        Dim digits As UInteger
-                        If UInteger.TryParse(New String(rec.ItemNumber.Where(AddressOf Char.IsDigit).ToArray()), digits) AndAlso digits = code Then
-                            Record = rec
-                            Exit For
-                        End If
-                    Next
-                End SyncLock
-            End If
+            If Record Is Nothing Then Record = FindItemByEpcCode(Epc)
             Return Record IsNot Nothing
+        End Function
+
+        ''' <summary>The item whose item number's digits are the item code the EPC carries, or Nothing.</summary>
+        Private Function FindItemByEpcCode(ByVal epc As String) As RFIDItemBaseRecord
+            Dim code As UInteger
+            If epc Is Nothing OrElse Not TryGetItemCode(epc.Trim(), code) Then Return Nothing
+            EnsureLoaded()
+            SyncLock _lock
+                For Each rec As RFIDItemBaseRecord In _items.Values
+                    Dim digits As UInteger
+                    If UInteger.TryParse(New String(rec.ItemNumber.Where(AddressOf Char.IsDigit).ToArray()), digits) AndAlso digits = code Then
+                        Return rec
+                    End If
+                Next
+            End SyncLock
+            Return Nothing
         End Function
 
         ''' <summary>Decodes 24 hex digits (six words, first word first) as a CALVENEX96 and gives its item code.</summary>
@@ -258,9 +260,9 @@ Namespace RenleTro.CabineTRACK.Lordezo
         Public Sub LogTagObservation(ByVal obs As TagObservation)
             Dim id As Integer
             Dim connected As Boolean
-            Dim item As RFIDItemBaseRecord = Nothing
-            If String.IsNullOrEmpty(obs.ItemNumber) AndAlso GetRfidItemBaseByTagEpc(obs.EPC, item, False, Date.MaxValue) Then
-                obs.ItemNumber = item.ItemNumber
+            If String.IsNullOrEmpty(obs.ItemNumber) Then
+                Dim item As RFIDItemBaseRecord = FindItemByEpcCode(obs.EPC)
+                If item IsNot Nothing Then obs.ItemNumber = item.ItemNumber
             End If
             SyncLock _lock
                 _lastId += 1
