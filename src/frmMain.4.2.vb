@@ -133,8 +133,10 @@ Partial Public Class frmMain
             ItemNameLabel.ForeColor = Color.Red
         End If
 
-        ' Scanning is switched off after both outcomes, before the completion check.
+        ' Scanning is switched off after both outcomes, before the completion check; the shift
+        ' status then shows the tags used up in this shift.
         SetScanning(False)
+        UpdateShiftStatus()
 
         ' The run ends only once successful writes reach the requested count. Failed writes leave
         ' _currentCount unchanged, so the run continues until enough tags succeed. While _tagCount

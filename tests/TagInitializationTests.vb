@@ -22,6 +22,7 @@ Public Class TagInitializationTests
             Assert.Equal({serials(0) + 1, serials(0) + 2}, {serials(1), serials(2)})
             MainWindow.WaitUntil(Function() form.ActionButton.Text = frmMain.tx_ScanStart)
             Assert.Equal("Count: 3 of 3", form.CountLabel.Text)
+            Assert.StartsWith("Items Processed: 3 ", form.CurrentShiftLabel.Text)
             Assert.Equal("", form.InputTextBox.Text)
             Assert.Equal("", form.CountTextBox.Text)
         End Using
