@@ -23,9 +23,8 @@ Public Class M5eControl
                                                               1200, 19200, _
                                                               57600})
         mEventQueue = New RenleTro.Utility.BlockingQueue(Of CtrlEvent)(100)
-        ' The stop events start out signalled. The first StopReadTagWithWait or
-        ' StopWriteTagWithWait returns True at once, even before the thread has processed the
-        ' stop.
+        ' StopReadTagWithWait and StopWriteTagWithWait reset these before queuing their stop, so
+        ' only a stop that the thread processes after that releases the wait.
         mReadTagStopped = New System.Threading.AutoResetEvent(True)
         mWriteTagStopped = New System.Threading.AutoResetEvent(True)
         ' Both events are manual-reset, so they stay set for the whole read or write session until
@@ -269,6 +268,7 @@ Public Class M5eControl
     Public Function StopReadTagWithWait(Optional ByVal Timeout_ms As Integer = 1500) As Boolean
         Dim Stopped As Boolean = False
 
+        mReadTagStopped.Reset()
         StopReadTag()
         ' The thread processes ReadTagStop only while connected. While disconnected, this wait
         ' runs out after Timeout_ms and is logged as Urgent.
@@ -321,6 +321,7 @@ Public Class M5eControl
     Public Function StopWriteTagWithWait(Optional ByVal Timeout_ms As Integer = 1500) As Boolean
         Dim Stopped As Boolean = False
 
+        mWriteTagStopped.Reset()
         StopWriteTag()
         ' As with reading, the stop is only processed while connected. Otherwise the wait runs out
         ' and is logged.
@@ -640,7 +641,7 @@ Public Class M5eControl
     ' Holds the one EPC to be written in the WriteTag() API if there is one to write
     '----------------------------------------------------------------------------------
     Private mPendingTagWrite As String
-    Protected mWriteTagMgr As WriteTagManager
+    Protected mWriteTagMgr As New WriteTagManager
 
     '-----------------------------------------------------------------------------------
     ' Holds the tag data to be written in the WriteTag() API
@@ -1213,7 +1214,7 @@ Public Class M5eControl
         If Status Then
             Status = Me.mMercuryComm.SetProtocolValue(ProtocolValue.Gen2Session, _
                                                       ProtocolID.Gen2, _
-                                                      CByte(C1G2.Session.S1), _
+                                                      CByte(Me.mGen2Session), _
                                                       CByte(Me.mGen2Target))
         End If
 
@@ -1221,7 +1222,7 @@ Public Class M5eControl
             Status = Me.mMercuryComm.SetProtocolValue(ProtocolValue.Gen2Q, _
                                                       ProtocolID.Gen2, _
                                                       Nothing, _
-                                                      CByte(0))
+                                                      Me.mGen2StartingQ)
         End If
 
         Return Status

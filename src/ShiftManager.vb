@@ -294,34 +294,38 @@ Public Class ShiftManager
         Static inTimedClicksLock As New Object
         Static inTimedClicks As Boolean = False
 
-        ' If set then a thread is already in this subroutine
+        ' If set then a thread is already in this subroutine. With no shifts added yet there is
+        ' nothing to check.
         SyncLock inTimedClicksLock
-            If inTimedClicks Then
+            If inTimedClicks OrElse mShiftInfoTable.Count = 0 Then
                 Return
             End If
             inTimedClicks = True
         End SyncLock
 
-        CheckForShiftChange()
+        ' The flag is cleared even when the check throws, so later ticks still run it.
+        Try
+            CheckForShiftChange()
 
-        ' if next shift start is getting close we check more often
-        Dim timeDiff As TimeSpan
-        timeDiff = mNextStartShiftDateTime - Now
-        ' The next start has already passed, so a 1 ms interval makes the next tick run the check
-        ' almost immediately.
-        If timeDiff.TotalDays <= 0 Then
-            ' shift change time near, it must have been changed, maybe due to daylight
-            ' savings time change or program shift settings change.
-            mShiftCheckTimer.Interval = 1
-        ElseIf timeDiff.TotalDays <= 1 Then
-            ' Within a day of the next start, the check runs every 60,000 ms (1 minute). Otherwise
-            ' it runs every 300,000 ms (5 minutes).
-            mShiftCheckTimer.Interval = 1000 * 60
-        Else
-            mShiftCheckTimer.Interval = 1000 * 60 * 5
-        End If
-
-        inTimedClicks = False
+            ' if next shift start is getting close we check more often
+            Dim timeDiff As TimeSpan
+            timeDiff = mNextStartShiftDateTime - Now
+            ' The next start has already passed, so a 1 ms interval makes the next tick run the check
+            ' almost immediately.
+            If timeDiff.TotalDays <= 0 Then
+                ' shift change time near, it must have been changed, maybe due to daylight
+                ' savings time change or program shift settings change.
+                mShiftCheckTimer.Interval = 1
+            ElseIf timeDiff.TotalDays <= 1 Then
+                ' Within a day of the next start, the check runs every 60,000 ms (1 minute). Otherwise
+                ' it runs every 300,000 ms (5 minutes).
+                mShiftCheckTimer.Interval = 1000 * 60
+            Else
+                mShiftCheckTimer.Interval = 1000 * 60 * 5
+            End If
+        Finally
+            inTimedClicks = False
+        End Try
     End Sub
 
 End Class

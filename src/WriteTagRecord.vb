@@ -94,8 +94,8 @@ Public Class WriteTagRecord
     Public ReadOnly Property IsExpired() As Boolean
         Get
             Dim TimeElapsed As TimeSpan = (Now - _lastseen)
-            ' 60 * 2500 = 150,000 ms, so a record goes stale 150 seconds after it was last seen.
-            Return (TimeElapsed).TotalMilliseconds > (60 * ExpirationSeconds)
+            ' A record goes stale ExpirationSeconds (2500 s) after it was last seen.
+            Return (TimeElapsed).TotalSeconds > ExpirationSeconds
         End Get
     End Property
 

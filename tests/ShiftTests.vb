@@ -33,6 +33,37 @@ Public Class ShiftTests
         Assert.Equal(Tuple.Create(Day.AddDays(-1).AddHours(23), 1), Current(manager, Day.AddHours(1)))
     End Sub
 
+    ''' <summary>
+    ''' A shift manager whose next shift start can be put in the past, with the next check 20 ms away.
+    ''' </summary>
+    Private Class DueShiftManager
+        Inherits ShiftManager
+
+        Public Sub New()
+            MyBase.New(New TimeSpan(7, 30, 0), New TimeSpan(17, 0, 0), New TimeSpan(23, 0, 0))
+        End Sub
+
+        Public Sub MakeShiftChangeDue()
+            mNextStartShiftDateTime = Now.AddMinutes(-1)
+            mShiftCheckTimer.Interval = 20
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub AShiftChangeHandlerThatThrowsDoesNotStopTheChecks()
+        Dim manager As New DueShiftManager()
+        Dim changes As Integer = 0
+        AddHandler manager.OnShiftChange, Sub(m)
+                                              changes += 1
+                                              If changes = 1 Then
+                                                  manager.MakeShiftChangeDue()
+                                                  Throw New InvalidOperationException("first change fails")
+                                              End If
+                                          End Sub
+        manager.MakeShiftChangeDue()
+        MainWindow.WaitUntil(Function() changes >= 2, 3000)
+    End Sub
+
     <Fact>
     Public Sub ClosingAndTabsAreLockedDuringARunAndAnIdleCloseSavesTheWindow()
         Using window As New MainWindow()
