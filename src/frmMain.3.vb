@@ -44,10 +44,10 @@ Partial Public Class frmMain
                 End If
                 txtTagInfo.Text = snapshot
                 tagRead = True
+                lblTagMessage.Text = Nothing
             Else
                 lblTagMessage.Text = My.Resources.frmMain_AWCCardNotInitialized
             End If
-            lblTagMessage.Text = Nothing
             lblTagMessage.ForeColor = SystemColors.ControlText
         Catch ex As Exception
             lblTagMessage.Text = ex.Message
@@ -90,6 +90,7 @@ Partial Public Class frmMain
                 End If
             End If
         Catch ex As Exception
+            Logger.Log(Logger.LogLevel.Error, "Shift change failed: {0}", ex.Message)
         End Try
     End Sub
 
@@ -180,7 +181,8 @@ Partial Public Class frmMain
                         End If
                 End Select
             End If
-        Catch
+        Catch ex As Exception
+            Logger.Log(Logger.LogLevel.Error, "Tag write response failed: {0}", ex.Message)
         End Try
     End Sub
 #End Region

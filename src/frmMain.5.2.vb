@@ -107,6 +107,7 @@ Partial Public Class frmMain
                 End If
             End If
         Catch ex As Exception
+            logger.Log(LogLevel.Error, "Cannot update the display in ShiftChange: {0}", ex.Message)
         End Try
 
     End Sub 'OnShiftChanged
@@ -223,7 +224,7 @@ Partial Public Class frmMain
                 BeginInvoke(New M5eControl.TagWriteResponseDelegate(AddressOf OnTagWriteResponse), sender, e)
             Else
                 ' Write results are handled only in tag initialization mode while running. In every
-                ' other case they are dropped, and exceptions here are swallowed without logging.
+                ' other case they are dropped.
                 Select Case _runMode
                     Case RunModes.TagInitialization
                         If _isRunning = True Then
@@ -233,6 +234,7 @@ Partial Public Class frmMain
                 End Select
             End If
         Catch ex As Exception
+            logger.Log(LogLevel.Error, "Cannot handle the tag in TagWriteResponse: {0}", ex.Message)
         End Try
     End Sub 'OnTagWriteResponse
 

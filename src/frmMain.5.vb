@@ -33,7 +33,9 @@ Partial Public Class frmMain
         Me.lnkUnregistered = New System.Windows.Forms.LinkLabel
         Me.trunkRegisteredToggle = New System.Windows.Forms.TabPage
         Me.SplitContainer2 = New System.Windows.Forms.SplitContainer
+        Me.trunkRegisteredTabs = New System.Windows.Forms.TabControl
         Me.trunkRegistered = New System.Windows.Forms.TabPage
+        Me.trunkUnregisteredTabs = New System.Windows.Forms.TabControl
         Me.trunkUnregistered = New System.Windows.Forms.TabPage
         Me.lnkViewLog = New System.Windows.Forms.LinkLabel
         Me.lnkSettings = New System.Windows.Forms.LinkLabel
@@ -266,14 +268,26 @@ Partial Public Class frmMain
         '
         'SplitContainer2.Panel1
         '
-        Me.SplitContainer2.Panel1.Controls.Add(Me.trunkRegistered)
+        Me.SplitContainer2.Panel1.Controls.Add(Me.trunkRegisteredTabs)
         '
         'SplitContainer2.Panel2
         '
-        Me.SplitContainer2.Panel2.Controls.Add(Me.trunkUnregistered)
+        Me.SplitContainer2.Panel2.Controls.Add(Me.trunkUnregisteredTabs)
         Me.SplitContainer2.Size = New System.Drawing.Size(354, 178)
         Me.SplitContainer2.SplitterDistance = 245
         Me.SplitContainer2.TabIndex = 0
+        '
+        'trunkRegisteredTabs
+        '
+        Me.trunkRegisteredTabs.Controls.Add(Me.trunkRegistered)
+        Me.trunkRegisteredTabs.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.trunkRegisteredTabs.Name = "trunkRegisteredTabs"
+        '
+        'trunkUnregisteredTabs
+        '
+        Me.trunkUnregisteredTabs.Controls.Add(Me.trunkUnregistered)
+        Me.trunkUnregisteredTabs.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.trunkUnregisteredTabs.Name = "trunkUnregisteredTabs"
         '
         'trunkRegistered
         '
@@ -1311,6 +1325,7 @@ Partial Public Class frmMain
         'HeaderToolStrip
         '
         Me.HeaderToolStrip.BackColor = System.Drawing.Color.FromArgb(CType(CType(227, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.HeaderToolStrip.Dock = System.Windows.Forms.DockStyle.Top
         Me.HeaderToolStrip.ImageScalingSize = New System.Drawing.Size(24, 24)
         Me.HeaderToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.sbcInterface, Me.tbrReadMode, Me.tsUSB, Me.tsDefaultPrinterSep, Me.tsbStartMenu})
         Me.HeaderToolStrip.Location = New System.Drawing.Point(0, 0)
@@ -1849,7 +1864,9 @@ Partial Public Class frmMain
     Friend WithEvents tstCheckForUpdates As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tstAbout As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents trunkRegisteredTabs As System.Windows.Forms.TabControl
     Friend WithEvents trunkRegistered As System.Windows.Forms.TabPage
+    Friend WithEvents trunkUnregisteredTabs As System.Windows.Forms.TabControl
     Friend WithEvents trunkUnregistered As System.Windows.Forms.TabPage
     ''' <summary>
     ''' Hidden at start; it shows only once code sets Visible.

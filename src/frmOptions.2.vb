@@ -96,13 +96,13 @@ Partial Public Class frmOptions
         Me.EmailTextBox.Text = My.Settings.StationName
         Me.CategoryComboBox.SelectedIndex = My.Settings.CALVENEX96_FilterValue
         Me.IntervalTextBox.Text = My.Settings.CALVENEX96_MfrCode.ToString()
-        Me._validator.AddNumberFunc(Me.LimitTextBox2, My.Settings.CALVENEX96_PlantCode, 0UI, 65535UI, True, True)
-        Me._validator.AddNumberFunc(Me.CommentTextBox, My.Settings.CALVENEX96_StationId, 0UI, 65535UI, True, True)
+        Me._validator.AddNumberFunc(Me.LimitTextBox2, My.Settings.CALVENEX96_PlantCode, 0UI, 255UI, True, True)
+        Me._validator.AddNumberFunc(Me.CommentTextBox, My.Settings.CALVENEX96_StationId, 0UI, 255UI, True, True)
         Me.DueDatePicker.Value = Now.Date.Add(My.Settings.Shift1StartTime)
         Me.EndDatePicker.Value = Now.Date.Add(My.Settings.Shift2StartTime)
         Me.StartDatePicker.Value = Now.Date.Add(My.Settings.Shift3StartTime)
         Me.GroupComboBox.SelectedIndex = Me.GroupComboBox.FindStringExact(My.Settings.RG900_SerialNumber)
-        Me._validator.AddNumberFunc(Me.LimitTextBox, My.Settings.RG900_TxPower_dBm, 0, 0, 255, False, False)
+        Me._validator.AddNumberFunc(Me.LimitTextBox, My.Settings.RG900_TxPower_dBm, 0, 0, 255, True, False)
         Me._validator.AddTextFunc(Me.DelimiterTextBox, Trim(My.Settings.HostDBConnectionString))
         Me._errorMessage = Trim(Me.DelimiterTextBox.Text)
     End Sub

@@ -22,19 +22,27 @@ Partial Public Class frmOptions
 
         If Not _validator.IsValid(CommentTextBox) Then
 
-            ' Answering Cancel skips this check and goes on to the next.
+            ' The check fails whichever button is pressed; answering Cancel leaves the focus where it is.
             If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.OKCancel, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.Cancel Then
                 OptionsTree.SelectedNode = OptionsTree.Nodes("nodBasicOptions")
                 CommentTextBox.Focus()
-                Return False
             End If
+            Return False
+
+        End If
+
+        ' ValidateForm shows the page of an invalid box and moves the focus to it.
+        If Not _validator.ValidateForm(LimitTextBox2) OrElse Not _validator.ValidateForm(LimitTextBox) Then
+
+            MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidLimit_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
 
         End If
 
         ' Only index 0 is rejected here.
         If CategoryComboBox.SelectedIndex = 0 Then
 
-            If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidTagTech_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.OKCancel, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly) <> Windows.Forms.DialogResult.Cancel Then
+            If MessageBox.Show(Me, My.Resources.pnlBasicOptions_MessageBox_InvalidTagTech_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.OKCancel, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.Cancel Then
                 OptionsTree.SelectedNode = OptionsTree.Nodes("nodTagOptions")
                 CategoryComboBox.Focus()
                 Return False
@@ -53,7 +61,7 @@ Partial Public Class frmOptions
 
         End If
 
-        ' Compared case-insensitively under Option Compare Text.
+        ' Compared case-insensitively under Option Compare Text with the text loaded or last tested.
         If DelimiterTextBox.Text.Trim() <> _errorMessage Then
 
             If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidTagLength_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.YesNo, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.No Then
@@ -77,8 +85,8 @@ Partial Public Class frmOptions
         My.Settings.HostIPAdrs = NameTextBox.Text
         My.Settings.StationName = EmailTextBox.Text
         My.Settings.CALVENEX96_FilterValue = CByte(CategoryComboBox.SelectedIndex)
-        ' CInt and CLng throw on text that is not a number in range, and CByte needs an index from
-        ' 0 to 255.
+        ' ValidateInput has checked the number boxes, so CInt and CLng get numbers in range; CByte
+        ' needs an index from 0 to 255.
         My.Settings.CALVENEX96_PlantCode = CInt(LimitTextBox2.Text)
         My.Settings.CALVENEX96_StationId = CInt(CommentTextBox.Text)
         ' Only the time of day is stored; the picker's date part is dropped.
@@ -108,6 +116,7 @@ Partial Public Class frmOptions
             Using connection As New System.Data.SqlClient.SqlConnection(DelimiterTextBox.Text.Trim())
                 connection.Open()
             End Using
+            _errorMessage = DelimiterTextBox.Text.Trim()
             MessageBox.Show("The connection to the host database succeeded.", HeaderLabel.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show(ex.Message, HeaderLabel.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -10,7 +10,8 @@ Namespace My.Resources
         Friend Const pnlBasicOptions_MessageBox_InvalidDossierID_Text As String = "The station id must be a number from 0 to 255."
         Friend Const pnlBasicOptions_MessageBox_InvalidTagTech_Text As String = "Choose a filter value for the tags."
         Friend Const pnlBasicOptions_MessageBox_InvalidTagStart_Text As String = "The host database connection string is empty. Enter it now?"
-        Friend Const pnlBasicOptions_MessageBox_InvalidTagLength_Text As String = "The host database connection string has changed. Check it again?"
+        Friend Const pnlBasicOptions_MessageBox_InvalidTagLength_Text As String = "The host database connection string has changed and has not been tested. Go back to test it?"
+        Friend Const pnlBasicOptions_MessageBox_InvalidLimit_Text As String = "Enter a number in the allowed range."
     End Module
 
 End Namespace
