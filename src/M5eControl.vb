@@ -1,9 +1,7 @@
 Imports RenleTro.RFID.ThingMagic
 Imports RenleTro.RFID.EPCglobal.TDS
-Imports RenleTro.RFID.EPCglobal.TDS.EPCRegisters
 Imports RenleTro.CabineTRACK.CALVENEX
 Imports RenleTro.FTDI
-Imports RenleTro.CabineTRACK.Lordezo.CALVENEX
 
 Public Class M5eControl
     Inherits RenleTro.Threading.ThreadManager

@@ -1,7 +1,4 @@
 Imports RenleTro.Utility
-Imports FTD2XX_NET
-Imports RenleTro.CabineTRACK.Lordezo.Labels.CALVENEX
-Imports RenleTro.CabineTRACK.Lordezo.ThingMagic
 Partial Public Class frmMain
     Inherits Form
 
