@@ -8,8 +8,8 @@ Partial Public Class frmMain
         Me._components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
         Me.ReadTagsStartStopButton = New System.Windows.Forms.Button()
-        Me.InputTextBox = New System.Windows.Forms.TextBox()
-        Me.ActionButton2 = New System.Windows.Forms.Button()
+        Me.ItemNumberTextBox = New System.Windows.Forms.TextBox()
+        Me.WriteTagButton = New System.Windows.Forms.Button()
         Me.ItemNumberLabel = New System.Windows.Forms.Label()
         Me.MainStatusStrip = New System.Windows.Forms.StatusStrip()
         Me.ReaderNameLabel = New System.Windows.Forms.ToolStripStatusLabel()
@@ -17,22 +17,22 @@ Partial Public Class frmMain
         Me.CurrentShiftLabel = New System.Windows.Forms.ToolStripStatusLabel()
         Me.NextTagIdLabel = New System.Windows.Forms.Label()
         Me.OptionsButton = New System.Windows.Forms.Button()
-        Me.ActionButton = New System.Windows.Forms.Button()
-        Me.ItemNumLabel = New System.Windows.Forms.Label()
+        Me.TagInitStartStopButton = New System.Windows.Forms.Button()
+        Me.MessageValueLabel = New System.Windows.Forms.Label()
         Me.ResultLabel = New System.Windows.Forms.Label()
         Me.LastTagIdLabel = New System.Windows.Forms.Label()
-        Me.ItemNameLabel = New System.Windows.Forms.Label()
+        Me.ResultValueLabel = New System.Windows.Forms.Label()
         Me.NextTagIdValueLabel = New System.Windows.Forms.Label()
-        Me.CountLabel2 = New System.Windows.Forms.Label()
+        Me.LastTagIdValueLabel = New System.Windows.Forms.Label()
         Me.Separator1Label = New System.Windows.Forms.Label()
         Me.Separator2Label = New System.Windows.Forms.Label()
-        Me.TagIdTextBox = New System.Windows.Forms.TextBox()
+        Me.CommentTextBox = New System.Windows.Forms.TextBox()
         Me.CommentLabel = New System.Windows.Forms.Label()
-        Me.CountTextBox = New System.Windows.Forms.TextBox()
+        Me.QuantityTextBox = New System.Windows.Forms.TextBox()
         Me.QuantityLabel = New System.Windows.Forms.Label()
-        Me.CountLabel3 = New System.Windows.Forms.Label()
         Me.CountLabel = New System.Windows.Forms.Label()
-        Me.AutoReadCheckBox = New System.Windows.Forms.CheckBox()
+        Me.CountStatusLabel = New System.Windows.Forms.Label()
+        Me.TagRewriteModeCheckBox = New System.Windows.Forms.CheckBox()
         Me.ClearInventoryButton = New System.Windows.Forms.Button()
         Me.InventoryColorUpdateTimer = New System.Windows.Forms.Timer(Me._components)
         Me.ModeTabs = New System.Windows.Forms.TabControl()
@@ -61,25 +61,25 @@ Partial Public Class frmMain
         Me.ReadTagsStartStopButton.Text = ResourceText.GetString(481)
         Me.ReadTagsStartStopButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(268) <> 0
         '
-        'InputTextBox
+        'ItemNumberTextBox
         '
-        Me.InputTextBox.CharacterCasing = CType(ConstantProvider.GetInt32(272), System.Windows.Forms.CharacterCasing)
-        Me.InputTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(276), ConstantProvider.GetInt32(280))
-        Me.InputTextBox.MaxLength = ConstantProvider.GetInt32(284)
-        Me.InputTextBox.Name = ResourceText.GetString(492)
-        Me.InputTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(288), ConstantProvider.GetInt32(292))
-        Me.InputTextBox.TabIndex = ConstantProvider.GetInt32(296)
+        Me.ItemNumberTextBox.CharacterCasing = CType(ConstantProvider.GetInt32(272), System.Windows.Forms.CharacterCasing)
+        Me.ItemNumberTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(276), ConstantProvider.GetInt32(280))
+        Me.ItemNumberTextBox.MaxLength = ConstantProvider.GetInt32(284)
+        Me.ItemNumberTextBox.Name = ResourceText.GetString(492)
+        Me.ItemNumberTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(288), ConstantProvider.GetInt32(292))
+        Me.ItemNumberTextBox.TabIndex = ConstantProvider.GetInt32(296)
         '
-        'ActionButton2
+        'WriteTagButton
         '
-        Me.ActionButton2.Anchor = CType(ConstantProvider.GetInt32(300), System.Windows.Forms.AnchorStyles)
-        Me.ActionButton2.Font = New System.Drawing.Font(ResourceText.GetString(399), ConstantProvider.GetSingle(304), CType(ConstantProvider.GetInt32(308), System.Drawing.FontStyle), CType(ConstantProvider.GetInt32(312), System.Drawing.GraphicsUnit), CByte(ConstantProvider.GetInt32(316)))
-        Me.ActionButton2.Location = New System.Drawing.Point(ConstantProvider.GetInt32(320), ConstantProvider.GetInt32(324))
-        Me.ActionButton2.Name = ResourceText.GetString(519)
-        Me.ActionButton2.Size = New System.Drawing.Size(ConstantProvider.GetInt32(328), ConstantProvider.GetInt32(332))
-        Me.ActionButton2.TabIndex = ConstantProvider.GetInt32(336)
-        Me.ActionButton2.Text = ResourceText.GetString(542)
-        Me.ActionButton2.UseVisualStyleBackColor = ConstantProvider.GetInt32(340) <> 0
+        Me.WriteTagButton.Anchor = CType(ConstantProvider.GetInt32(300), System.Windows.Forms.AnchorStyles)
+        Me.WriteTagButton.Font = New System.Drawing.Font(ResourceText.GetString(399), ConstantProvider.GetSingle(304), CType(ConstantProvider.GetInt32(308), System.Drawing.FontStyle), CType(ConstantProvider.GetInt32(312), System.Drawing.GraphicsUnit), CByte(ConstantProvider.GetInt32(316)))
+        Me.WriteTagButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(320), ConstantProvider.GetInt32(324))
+        Me.WriteTagButton.Name = ResourceText.GetString(519)
+        Me.WriteTagButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(328), ConstantProvider.GetInt32(332))
+        Me.WriteTagButton.TabIndex = ConstantProvider.GetInt32(336)
+        Me.WriteTagButton.Text = ResourceText.GetString(542)
+        Me.WriteTagButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(340) <> 0
         '
         'ItemNumberLabel
         '
@@ -150,24 +150,24 @@ Partial Public Class frmMain
         Me.OptionsButton.Text = ResourceText.GetString(924)
         Me.OptionsButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(532) <> 0
         '
-        'ActionButton
+        'TagInitStartStopButton
         '
-        Me.ActionButton.Anchor = CType(ConstantProvider.GetInt32(536), System.Windows.Forms.AnchorStyles)
-        Me.ActionButton.Font = New System.Drawing.Font(ResourceText.GetString(399), ConstantProvider.GetSingle(540), CType(ConstantProvider.GetInt32(544), System.Drawing.FontStyle), CType(ConstantProvider.GetInt32(548), System.Drawing.GraphicsUnit), CByte(ConstantProvider.GetInt32(552)))
-        Me.ActionButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(556), ConstantProvider.GetInt32(560))
-        Me.ActionButton.Name = ResourceText.GetString(941)
-        Me.ActionButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(564), ConstantProvider.GetInt32(568))
-        Me.ActionButton.TabIndex = ConstantProvider.GetInt32(572)
-        Me.ActionButton.Text = ResourceText.GetString(980)
-        Me.ActionButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(576) <> 0
+        Me.TagInitStartStopButton.Anchor = CType(ConstantProvider.GetInt32(536), System.Windows.Forms.AnchorStyles)
+        Me.TagInitStartStopButton.Font = New System.Drawing.Font(ResourceText.GetString(399), ConstantProvider.GetSingle(540), CType(ConstantProvider.GetInt32(544), System.Drawing.FontStyle), CType(ConstantProvider.GetInt32(548), System.Drawing.GraphicsUnit), CByte(ConstantProvider.GetInt32(552)))
+        Me.TagInitStartStopButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(556), ConstantProvider.GetInt32(560))
+        Me.TagInitStartStopButton.Name = ResourceText.GetString(941)
+        Me.TagInitStartStopButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(564), ConstantProvider.GetInt32(568))
+        Me.TagInitStartStopButton.TabIndex = ConstantProvider.GetInt32(572)
+        Me.TagInitStartStopButton.Text = ResourceText.GetString(980)
+        Me.TagInitStartStopButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(576) <> 0
         '
-        'ItemNumLabel
+        'MessageValueLabel
         '
-        Me.ItemNumLabel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(580), ConstantProvider.GetInt32(584))
-        Me.ItemNumLabel.Name = ResourceText.GetString(993)
-        Me.ItemNumLabel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(588), ConstantProvider.GetInt32(592))
-        Me.ItemNumLabel.TabIndex = ConstantProvider.GetInt32(596)
-        Me.ItemNumLabel.Text = ResourceText.GetString(1024)
+        Me.MessageValueLabel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(580), ConstantProvider.GetInt32(584))
+        Me.MessageValueLabel.Name = ResourceText.GetString(993)
+        Me.MessageValueLabel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(588), ConstantProvider.GetInt32(592))
+        Me.MessageValueLabel.TabIndex = ConstantProvider.GetInt32(596)
+        Me.MessageValueLabel.Text = ResourceText.GetString(1024)
         '
         'ResultLabel
         '
@@ -187,14 +187,14 @@ Partial Public Class frmMain
         Me.LastTagIdLabel.TabIndex = ConstantProvider.GetInt32(644)
         Me.LastTagIdLabel.Text = ResourceText.GetString(1102)
         '
-        'ItemNameLabel
+        'ResultValueLabel
         '
-        Me.ItemNameLabel.AutoSize = ConstantProvider.GetInt32(648) <> 0
-        Me.ItemNameLabel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(652), ConstantProvider.GetInt32(656))
-        Me.ItemNameLabel.Name = ResourceText.GetString(1127)
-        Me.ItemNameLabel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(660), ConstantProvider.GetInt32(664))
-        Me.ItemNameLabel.TabIndex = ConstantProvider.GetInt32(668)
-        Me.ItemNameLabel.Text = ResourceText.GetString(1156)
+        Me.ResultValueLabel.AutoSize = ConstantProvider.GetInt32(648) <> 0
+        Me.ResultValueLabel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(652), ConstantProvider.GetInt32(656))
+        Me.ResultValueLabel.Name = ResourceText.GetString(1127)
+        Me.ResultValueLabel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(660), ConstantProvider.GetInt32(664))
+        Me.ResultValueLabel.TabIndex = ConstantProvider.GetInt32(668)
+        Me.ResultValueLabel.Text = ResourceText.GetString(1156)
         '
         'NextTagIdValueLabel
         '
@@ -205,14 +205,14 @@ Partial Public Class frmMain
         Me.NextTagIdValueLabel.TabIndex = ConstantProvider.GetInt32(692)
         Me.NextTagIdValueLabel.Text = ResourceText.GetString(1208)
         '
-        'CountLabel2
+        'LastTagIdValueLabel
         '
-        Me.CountLabel2.AutoSize = ConstantProvider.GetInt32(696) <> 0
-        Me.CountLabel2.Location = New System.Drawing.Point(ConstantProvider.GetInt32(700), ConstantProvider.GetInt32(704))
-        Me.CountLabel2.Name = ResourceText.GetString(1223)
-        Me.CountLabel2.Size = New System.Drawing.Size(ConstantProvider.GetInt32(708), ConstantProvider.GetInt32(712))
-        Me.CountLabel2.TabIndex = ConstantProvider.GetInt32(716)
-        Me.CountLabel2.Text = ResourceText.GetString(1208)
+        Me.LastTagIdValueLabel.AutoSize = ConstantProvider.GetInt32(696) <> 0
+        Me.LastTagIdValueLabel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(700), ConstantProvider.GetInt32(704))
+        Me.LastTagIdValueLabel.Name = ResourceText.GetString(1223)
+        Me.LastTagIdValueLabel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(708), ConstantProvider.GetInt32(712))
+        Me.LastTagIdValueLabel.TabIndex = ConstantProvider.GetInt32(716)
+        Me.LastTagIdValueLabel.Text = ResourceText.GetString(1208)
         '
         'Separator1Label
         '
@@ -232,13 +232,13 @@ Partial Public Class frmMain
         Me.Separator2Label.Size = New System.Drawing.Size(ConstantProvider.GetInt32(764), ConstantProvider.GetInt32(768))
         Me.Separator2Label.TabIndex = ConstantProvider.GetInt32(772)
         '
-        'TagIdTextBox
+        'CommentTextBox
         '
-        Me.TagIdTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(776), ConstantProvider.GetInt32(780))
-        Me.TagIdTextBox.MaxLength = ConstantProvider.GetInt32(784)
-        Me.TagIdTextBox.Name = ResourceText.GetString(1312)
-        Me.TagIdTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(788), ConstantProvider.GetInt32(792))
-        Me.TagIdTextBox.TabIndex = ConstantProvider.GetInt32(796)
+        Me.CommentTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(776), ConstantProvider.GetInt32(780))
+        Me.CommentTextBox.MaxLength = ConstantProvider.GetInt32(784)
+        Me.CommentTextBox.Name = ResourceText.GetString(1312)
+        Me.CommentTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(788), ConstantProvider.GetInt32(792))
+        Me.CommentTextBox.TabIndex = ConstantProvider.GetInt32(796)
         '
         'CommentLabel
         '
@@ -249,13 +249,13 @@ Partial Public Class frmMain
         Me.CommentLabel.TabIndex = ConstantProvider.GetInt32(820)
         Me.CommentLabel.Text = ResourceText.GetString(1354)
         '
-        'CountTextBox
+        'QuantityTextBox
         '
-        Me.CountTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(824), ConstantProvider.GetInt32(828))
-        Me.CountTextBox.MaxLength = ConstantProvider.GetInt32(832)
-        Me.CountTextBox.Name = ResourceText.GetString(1373)
-        Me.CountTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(836), ConstantProvider.GetInt32(840))
-        Me.CountTextBox.TabIndex = ConstantProvider.GetInt32(844)
+        Me.QuantityTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(824), ConstantProvider.GetInt32(828))
+        Me.QuantityTextBox.MaxLength = ConstantProvider.GetInt32(832)
+        Me.QuantityTextBox.Name = ResourceText.GetString(1373)
+        Me.QuantityTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(836), ConstantProvider.GetInt32(840))
+        Me.QuantityTextBox.TabIndex = ConstantProvider.GetInt32(844)
         '
         'QuantityLabel
         '
@@ -266,33 +266,33 @@ Partial Public Class frmMain
         Me.QuantityLabel.TabIndex = ConstantProvider.GetInt32(868)
         Me.QuantityLabel.Text = ResourceText.GetString(1419)
         '
-        'CountLabel3
-        '
-        Me.CountLabel3.AutoSize = ConstantProvider.GetInt32(872) <> 0
-        Me.CountLabel3.Location = New System.Drawing.Point(ConstantProvider.GetInt32(876), ConstantProvider.GetInt32(880))
-        Me.CountLabel3.Name = ResourceText.GetString(1440)
-        Me.CountLabel3.Size = New System.Drawing.Size(ConstantProvider.GetInt32(884), ConstantProvider.GetInt32(888))
-        Me.CountLabel3.TabIndex = ConstantProvider.GetInt32(892)
-        Me.CountLabel3.Text = ResourceText.GetString(1457)
-        '
         'CountLabel
         '
-        Me.CountLabel.AutoSize = ConstantProvider.GetInt32(896) <> 0
-        Me.CountLabel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(900), ConstantProvider.GetInt32(904))
-        Me.CountLabel.Name = ResourceText.GetString(1470)
-        Me.CountLabel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(908), ConstantProvider.GetInt32(912))
-        Me.CountLabel.TabIndex = ConstantProvider.GetInt32(916)
-        Me.CountLabel.Text = ResourceText.GetString(1499)
+        Me.CountLabel.AutoSize = ConstantProvider.GetInt32(872) <> 0
+        Me.CountLabel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(876), ConstantProvider.GetInt32(880))
+        Me.CountLabel.Name = ResourceText.GetString(1440)
+        Me.CountLabel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(884), ConstantProvider.GetInt32(888))
+        Me.CountLabel.TabIndex = ConstantProvider.GetInt32(892)
+        Me.CountLabel.Text = ResourceText.GetString(1457)
         '
-        'AutoReadCheckBox
+        'CountStatusLabel
         '
-        Me.AutoReadCheckBox.AutoSize = ConstantProvider.GetInt32(920) <> 0
-        Me.AutoReadCheckBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(924), ConstantProvider.GetInt32(928))
-        Me.AutoReadCheckBox.Name = ResourceText.GetString(1528)
-        Me.AutoReadCheckBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(932), ConstantProvider.GetInt32(936))
-        Me.AutoReadCheckBox.TabIndex = ConstantProvider.GetInt32(940)
-        Me.AutoReadCheckBox.Text = ResourceText.GetString(1563)
-        Me.AutoReadCheckBox.UseVisualStyleBackColor = ConstantProvider.GetInt32(944) <> 0
+        Me.CountStatusLabel.AutoSize = ConstantProvider.GetInt32(896) <> 0
+        Me.CountStatusLabel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(900), ConstantProvider.GetInt32(904))
+        Me.CountStatusLabel.Name = ResourceText.GetString(1470)
+        Me.CountStatusLabel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(908), ConstantProvider.GetInt32(912))
+        Me.CountStatusLabel.TabIndex = ConstantProvider.GetInt32(916)
+        Me.CountStatusLabel.Text = ResourceText.GetString(1499)
+        '
+        'TagRewriteModeCheckBox
+        '
+        Me.TagRewriteModeCheckBox.AutoSize = ConstantProvider.GetInt32(920) <> 0
+        Me.TagRewriteModeCheckBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(924), ConstantProvider.GetInt32(928))
+        Me.TagRewriteModeCheckBox.Name = ResourceText.GetString(1528)
+        Me.TagRewriteModeCheckBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(932), ConstantProvider.GetInt32(936))
+        Me.TagRewriteModeCheckBox.TabIndex = ConstantProvider.GetInt32(940)
+        Me.TagRewriteModeCheckBox.Text = ResourceText.GetString(1563)
+        Me.TagRewriteModeCheckBox.UseVisualStyleBackColor = ConstantProvider.GetInt32(944) <> 0
         '
         'ClearInventoryButton
         '
@@ -320,22 +320,22 @@ Partial Public Class frmMain
         '
         Me.TagInitializationTab.Controls.Add(Me.DescriptionLabel)
         Me.TagInitializationTab.Controls.Add(Me.ItemNumberLabel)
-        Me.TagInitializationTab.Controls.Add(Me.ItemNumLabel)
-        Me.TagInitializationTab.Controls.Add(Me.AutoReadCheckBox)
-        Me.TagInitializationTab.Controls.Add(Me.CountLabel2)
+        Me.TagInitializationTab.Controls.Add(Me.MessageValueLabel)
+        Me.TagInitializationTab.Controls.Add(Me.TagRewriteModeCheckBox)
+        Me.TagInitializationTab.Controls.Add(Me.LastTagIdValueLabel)
         Me.TagInitializationTab.Controls.Add(Me.LastTagIdLabel)
-        Me.TagInitializationTab.Controls.Add(Me.InputTextBox)
-        Me.TagInitializationTab.Controls.Add(Me.ItemNameLabel)
+        Me.TagInitializationTab.Controls.Add(Me.ItemNumberTextBox)
+        Me.TagInitializationTab.Controls.Add(Me.ResultValueLabel)
         Me.TagInitializationTab.Controls.Add(Me.CommentLabel)
         Me.TagInitializationTab.Controls.Add(Me.ResultLabel)
-        Me.TagInitializationTab.Controls.Add(Me.TagIdTextBox)
-        Me.TagInitializationTab.Controls.Add(Me.ActionButton2)
+        Me.TagInitializationTab.Controls.Add(Me.CommentTextBox)
+        Me.TagInitializationTab.Controls.Add(Me.WriteTagButton)
         Me.TagInitializationTab.Controls.Add(Me.QuantityLabel)
         Me.TagInitializationTab.Controls.Add(Me.NextTagIdValueLabel)
-        Me.TagInitializationTab.Controls.Add(Me.CountTextBox)
+        Me.TagInitializationTab.Controls.Add(Me.QuantityTextBox)
+        Me.TagInitializationTab.Controls.Add(Me.CountStatusLabel)
+        Me.TagInitializationTab.Controls.Add(Me.TagInitStartStopButton)
         Me.TagInitializationTab.Controls.Add(Me.CountLabel)
-        Me.TagInitializationTab.Controls.Add(Me.ActionButton)
-        Me.TagInitializationTab.Controls.Add(Me.CountLabel3)
         Me.TagInitializationTab.Controls.Add(Me.Separator1Label)
         Me.TagInitializationTab.Controls.Add(Me.NextTagIdLabel)
         Me.TagInitializationTab.Location = New System.Drawing.Point(ConstantProvider.GetInt32(1020), ConstantProvider.GetInt32(1024))

@@ -35,17 +35,17 @@ Partial Public Class frmMain
 
         ' ValidateItemNum looks the item up through _hostControl, which is only assigned further
         ' down in this method.
-        AddValidatedItemNumberControl(_formValidator, InputTextBox, Nothing, AddressOf ValidateItemNum, True)
-        AddValidatedTextControl(_formValidator, TagIdTextBox, Nothing, "", True)
-        ' The count field is numeric, with 1 and 999 as its bounds.
-        AddValidatedNumericControl(_formValidator, CountTextBox, 1, 1, 999, True, True)
+        AddValidatedItemNumberControl(_formValidator, ItemNumberTextBox, Nothing, AddressOf ValidateItemNum, True)
+        AddValidatedTextControl(_formValidator, CommentTextBox, Nothing, "", True)
+        ' The quantity field is numeric, with 1 and 999 as its bounds.
+        AddValidatedNumericControl(_formValidator, QuantityTextBox, 1, 1, 999, True, True)
 
         ' Clear labels and reset status
         SetLabel(NextTagIdValueLabel, Nothing)
-        SetLabel(CountLabel, Nothing)
-        SetLabel(CountLabel2, Nothing)
-        SetLabel(ItemNameLabel, Nothing)
-        SetLabel(ItemNumLabel, Nothing)
+        SetLabel(CountStatusLabel, Nothing)
+        SetLabel(LastTagIdValueLabel, Nothing)
+        SetLabel(ResultValueLabel, Nothing)
+        SetLabel(MessageValueLabel, Nothing)
         SetLabel(DescriptionLabel, Nothing)
         UpdateControlStates()
         RefreshReaderInfo()
@@ -72,8 +72,8 @@ Partial Public Class frmMain
 
         ' 1000 ms, so the timer ticks once per second.
         InitializeTimer(InventoryColorUpdateTimer, 1000)
-        InitializeTimer(ReadTagsPollTimer, 250)
-        ReadTagsPollTimer.Start()
+        InitializeTimer(TagWritePollTimer, 250)
+        TagWritePollTimer.Start()
 
         _hostControl = New HostControl(My.Settings.HostIPAdrs, My.Settings.HostPort, My.Settings.StationName)
         AddHandler _hostControl.OnConnectionStatusChanged, AddressOf OnHostConnectionChanged
@@ -174,46 +174,46 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub OnModeTabSelected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles ModeTabs.Selected
-        ' Entering initialization clears the previous item's input and unticks auto-read.
+        ' Entering initialization clears the previous item's input and unticks rewrite mode.
         If e.TabPage Is TagInitializationTab Then
             ' Clear item information
-            SetText(InputTextBox, Nothing)
+            SetText(ItemNumberTextBox, Nothing)
             SetLabel(DescriptionLabel, Nothing)
-            SetText(CountTextBox, Nothing)
-            SetChecked(AutoReadCheckBox, False)
+            SetText(QuantityTextBox, Nothing)
+            SetChecked(TagRewriteModeCheckBox, False)
         End If
     End Sub
 
-    Private Sub OnAutoReadCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoReadCheckBox.CheckedChanged
-        If IsChecked(AutoReadCheckBox) Then
-            ' A failed password check unticks the box, so alternate mode is set only after the
+    Private Sub OnTagRewriteModeCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TagRewriteModeCheckBox.CheckedChanged
+        If IsChecked(TagRewriteModeCheckBox) Then
+            ' A failed password check unticks the box, so rewrite mode is set only after the
             ' password is accepted.
             If Not CheckPassword(My.Settings.InstalledResourceCode) Then
-                SetChecked(AutoReadCheckBox, False)
+                SetChecked(TagRewriteModeCheckBox, False)
             Else
-                _isAlternateMode = True
+                _isRewriteMode = True
             End If
         Else
-            _isAlternateMode = False
+            _isRewriteMode = False
         End If
     End Sub
 
-    Private Sub OnPollTimerTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton.Click
-        ' Nothing happens while the reader is unavailable; otherwise each tick advances the
+    Private Sub OnTagInitStartStopClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TagInitStartStopButton.Click
+        ' Nothing happens while the reader is unavailable; otherwise each click advances the
         ' current mode.
         If Not IsReaderAvailable Then Exit Sub
 
         Select Case _runMode
             Case RunModes.Idle
-                PrepareInitialization()
+                StartTagInitialization()
             Case RunModes.TagInitialization
-                SetReadingState(True)
+                StopTagInitialization(True)
             Case RunModes.ReadTags
-                EnableControl(ActionButton, True)
+                EnableControl(TagInitStartStopButton, True)
         End Select
     End Sub
 
-    Private Sub OnReadTagsPollTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadTagsPollTimer.Tick
+    Private Sub OnTagWritePollTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TagWritePollTimer.Tick
         If _reader Is Nothing Then
             Exit Sub
         End If
@@ -227,7 +227,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        ShowPendingTag(_tagManager.PendingTag)
+        WritePendingTag(_tagManager.PendingTag)
     End Sub
 #End Region
 
@@ -270,7 +270,7 @@ Partial Public Class frmMain
     Private Sub OnControlValidated(ByVal ctrl As System.Windows.Forms.Control, ByVal isValid As Boolean)
         ' This is re-evaluated after every control validation, so the button follows both the form
         ' state and the reader connection.
-        EnableControl(ActionButton, IsReaderAvailable AndAlso FormIsValid(_formValidator))
+        EnableControl(TagInitStartStopButton, IsReaderAvailable AndAlso FormIsValid(_formValidator))
     End Sub
 #End Region
 End Class

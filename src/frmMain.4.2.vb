@@ -14,16 +14,16 @@ Partial Public Class frmMain
 
 #Region "Tag Initialization"
 
-    Private Sub PrepareInitialization()
+    Private Sub StartTagInitialization()
         If _runMode <> RunModes.Idle Then
             Return
         End If
 
-        _tagManager.ItemCode = InputTextBox.Text
-        _comment = TagIdTextBox.Text
+        _tagManager.ItemCode = ItemNumberTextBox.Text
+        _comment = CommentTextBox.Text
 
         ' A count that does not parse or is below 1 leaves the screen idle without starting a run.
-        If Not Integer.TryParse(Trim(CountTextBox.Text), _tagCount) Then
+        If Not Integer.TryParse(Trim(QuantityTextBox.Text), _tagCount) Then
             Return
         End If
 
@@ -35,14 +35,14 @@ Partial Public Class frmMain
         _currentCount = 0
         RefreshTagDisplay()
 
-        My.Settings.LastItemNumber = InputTextBox.Text
+        My.Settings.LastItemNumber = ItemNumberTextBox.Text
         ' Run mode is set before the reader starts so the poll timer stops starting and stopping
         ' reads for the length of the run.
         SetRunMode(RunModes.TagInitialization)
         _reader.ClearWriteTagBuffer()
     End Sub
 
-    Private Sub SetReadingState(ByVal resetFields As Boolean)
+    Private Sub StopTagInitialization(ByVal resetFields As Boolean)
         ' Only an active initialization run is ended. Otherwise the call does nothing.
         If _runMode <> RunModes.TagInitialization Then
             Return
@@ -56,27 +56,27 @@ Partial Public Class frmMain
         SetRunMode(RunModes.Idle)
 
         If resetFields Then
-            InputTextBox.Text = Nothing
+            ItemNumberTextBox.Text = Nothing
             DescriptionLabel.Text = Nothing
-            TagIdTextBox.Text = Nothing
-            CountTextBox.Text = ""
-            AutoReadCheckBox.Checked = False
+            CommentTextBox.Text = Nothing
+            QuantityTextBox.Text = ""
+            TagRewriteModeCheckBox.Checked = False
         End If
 
-        InputTextBox.Focus()
+        ItemNumberTextBox.Focus()
     End Sub
 
-    Private Sub ShowPendingTag(ByVal tag As RenleTro.CabineTRACK.CALVENEX.CALVENEX96)
+    Private Sub WritePendingTag(ByVal tag As RenleTro.CabineTRACK.CALVENEX.CALVENEX96)
         SetScanning(True)
 
-        ItemNameLabel.Text = ""
-        ItemNameLabel.ForeColor = Color.Green
+        ResultValueLabel.Text = ""
+        ResultValueLabel.ForeColor = Color.Green
 
         ' The pending tag is kept until a successful write clears it. The write waits, with no
         ' timeout, for a tag to come to the antenna.
         _calvenex = tag
 
-        If Not _isAlternateMode Then
+        If Not _isRewriteMode Then
             _reader.StartWriteTag(System.Threading.Timeout.Infinite, tag)
         Else
             _reader.StartReWriteTag(System.Threading.Timeout.Infinite, tag)
@@ -90,9 +90,9 @@ Partial Public Class frmMain
     Private Sub HandleTagRecord(ByVal e As WriteTagRecord)
         If e.IsSuccess Then
 
-            ' Alternate mode records a Ck_Touch observation. Otherwise the write is recorded as
+            ' Rewrite mode records a Ck_Touch observation. Otherwise the write is recorded as
             ' Initializing.
-            If _isAlternateMode Then
+            If _isRewriteMode Then
                 SendObservation(DirectCast(e.EPCEncoding, RenleTro.CabineTRACK.CALVENEX.CALVENEX96), RenleTro.CabineTRACK.Lordezo.TagObservation.ObservationType.Ck_Touch)
             Else
                 SendObservation(DirectCast(e.EPCEncoding, RenleTro.CabineTRACK.CALVENEX.CALVENEX96), RenleTro.CabineTRACK.Lordezo.TagObservation.ObservationType.Initializing)
@@ -100,14 +100,14 @@ Partial Public Class frmMain
 
             _currentCount = _currentCount + 1
 
-            If Not _isAlternateMode Then
+            If Not _isRewriteMode Then
                 Dim nextTag As RenleTro.CabineTRACK.CALVENEX.CALVENEX96 = _tagManager.NextTag
             End If
 
-            ItemNameLabel.Text = ""
-            ItemNameLabel.ForeColor = Color.Green
+            ResultValueLabel.Text = ""
+            ResultValueLabel.ForeColor = Color.Green
 
-            CountLabel2.Text = RenleTro.CabineTRACK.Lordezo.LordezoSupport.CALVENEX.GetCodeFromEPC(e.EPCEncoding)
+            LastTagIdValueLabel.Text = RenleTro.CabineTRACK.Lordezo.LordezoSupport.CALVENEX.GetCodeFromEPC(e.EPCEncoding)
 
             _calvenex = Nothing
             RefreshTagDisplay()
@@ -120,14 +120,14 @@ Partial Public Class frmMain
 
                 Case WriteTagRecord.TagStatus.FailedVerification
 
-                    If Not _isAlternateMode Then
+                    If Not _isRewriteMode Then
                         Dim nextTag As RenleTro.CabineTRACK.CALVENEX.CALVENEX96 = _tagManager.NextTag
                     End If
                     RefreshTagDisplay()
             End Select
 
-            ItemNameLabel.Text = String.Format("{0}", e.ErrorString)
-            ItemNameLabel.ForeColor = Color.Red
+            ResultValueLabel.Text = String.Format("{0}", e.ErrorString)
+            ResultValueLabel.ForeColor = Color.Red
         End If
 
         ' Scanning is switched off after both outcomes, before the completion check; the shift
@@ -140,7 +140,7 @@ Partial Public Class frmMain
         ' is 0, no run is ended here.
         If (_tagCount > 0) And ((_currentCount < _tagCount) = False) Then
 
-            SetReadingState(True)
+            StopTagInitialization(True)
 
         End If
 
@@ -148,34 +148,34 @@ Partial Public Class frmMain
 
 #End Region
 
-#Region "Polling"
+#Region "Read Tags"
 
     ''' <summary>
-    ''' Each tick flips between Idle and ReadTags, so nearby tags are read for one tick and reading
-    ''' stops on the next. During tag initialization the tick only disables the button.
+    ''' Each click flips between Idle and ReadTags, so nearby tags are read from one click until
+    ''' the next. During tag initialization the click only disables the button.
     ''' </summary>
-    Private Sub OnPollTimerTick2(ByVal sender As Object, ByVal e As EventArgs) Handles ReadTagsStartStopButton.Click
+    Private Sub OnReadTagsStartStopClick(ByVal sender As Object, ByVal e As EventArgs) Handles ReadTagsStartStopButton.Click
         If Not IsReaderAvailable Then
             Return
         End If
 
         Select Case _runMode
             Case RunModes.Idle
-                ShowIdleState()
+                StartReadTags()
             Case RunModes.TagInitialization
                 ReadTagsStartStopButton.Enabled = False
             Case RunModes.ReadTags
-                ShowReadTagsState()
+                StopReadTags()
         End Select
     End Sub
 
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles ClearInventoryButton.Click
+    Private Sub OnClearInventoryClick(ByVal sender As Object, ByVal e As EventArgs) Handles ClearInventoryButton.Click
         InventoryListView.Items.Clear()
-        _elapsedSeconds = 0
-        ReadTagCountLabel.Text = _elapsedSeconds.ToString()
+        _readTagCount = 0
+        ReadTagCountLabel.Text = _readTagCount.ToString()
     End Sub
 
-    Private Sub ShowIdleState()
+    Private Sub StartReadTags()
         If _runMode <> RunModes.Idle Then
             Return
         End If
@@ -188,7 +188,7 @@ Partial Public Class frmMain
         _reader.StartReadTag(System.Threading.Timeout.Infinite)
     End Sub
 
-    Private Sub ShowReadTagsState()
+    Private Sub StopReadTags()
         If _runMode <> RunModes.ReadTags Then
             Return
         End If
@@ -198,7 +198,7 @@ Partial Public Class frmMain
         SetRunMode(RunModes.Idle)
     End Sub
 
-    Private Sub OnStopClick(ByVal sender As Object, ByVal e As EventArgs) Handles InventoryColorUpdateTimer.Tick
+    Private Sub OnInventoryColorUpdateTick(ByVal sender As Object, ByVal e As EventArgs) Handles InventoryColorUpdateTimer.Tick
         UpdateTagAges()
     End Sub
 
@@ -213,18 +213,18 @@ Partial Public Class frmMain
 
         ' The second argument is True whenever a run or a read is in progress.
         Using optionsForm As New frmOptions(_reader, (_runMode = RunModes.Idle) = False)
-            Dim oldTagPrefix As Byte
+            Dim oldFilterValue As Byte
             Dim oldHostPort As String
             ' Settings are captured before the dialog so changes made in it can be detected
             ' afterwards.
             Dim oldPlantCode As Byte = My.Settings.CALVENEX96_PlantCode
-            Dim oldLineCode As Byte = My.Settings.CALVENEX96_MfrCode
-            Dim oldTagVersion As Byte
+            Dim oldMfrCode As Byte = My.Settings.CALVENEX96_MfrCode
+            Dim oldProcCode As Byte
             Dim oldFirstShift, oldSecondShift, oldThirdShift As TimeSpan
-            Dim oldStationCode As Byte = My.Settings.CALVENEX96_StationId
+            Dim oldStationId As Byte = My.Settings.CALVENEX96_StationId
 
-            oldTagPrefix = My.Settings.CALVENEX96_FilterValue
-            oldTagVersion = My.Settings.CALVENEX96_ProcCode
+            oldFilterValue = My.Settings.CALVENEX96_FilterValue
+            oldProcCode = My.Settings.CALVENEX96_ProcCode
             oldFirstShift = My.Settings.Shift1StartTime
             oldSecondShift = My.Settings.Shift2StartTime
             oldThirdShift = My.Settings.Shift3StartTime
@@ -248,7 +248,7 @@ Partial Public Class frmMain
                 AddHandler _shiftManager.OnShiftChange, AddressOf OnShiftChanged
                 UpdateShiftStatus()
                 _tagManager = New TagManager(_shiftManager)
-            ElseIf My.Settings.CALVENEX96_PlantCode <> oldPlantCode OrElse My.Settings.CALVENEX96_MfrCode <> oldLineCode OrElse My.Settings.CALVENEX96_StationId <> oldStationCode OrElse My.Settings.CALVENEX96_FilterValue <> oldTagPrefix OrElse My.Settings.CALVENEX96_ProcCode <> oldTagVersion Then
+            ElseIf My.Settings.CALVENEX96_PlantCode <> oldPlantCode OrElse My.Settings.CALVENEX96_MfrCode <> oldMfrCode OrElse My.Settings.CALVENEX96_StationId <> oldStationId OrElse My.Settings.CALVENEX96_FilterValue <> oldFilterValue OrElse My.Settings.CALVENEX96_ProcCode <> oldProcCode Then
                 _tagManager = New TagManager(_shiftManager)
             End If
 

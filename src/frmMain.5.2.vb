@@ -50,7 +50,7 @@ Partial Public Class frmMain
 
     Private Sub RefreshTagDisplay()
 
-        ' Computed before the Try so the action button below still gets a value when reading the
+        ' Computed before the Try so the write tag button below still gets a value when reading the
         ' current tag throws.
         Dim [readOnly] As Boolean = My.Settings.ViewOnlyMode <> 0
         Try
@@ -58,19 +58,19 @@ Partial Public Class frmMain
 
             If curTag IsNot Nothing Then
                 Dim strEPC As String = Encode112Hex(curTag)
-                ' In alternate mode the reader's ID is appended as 16 uppercase hex digits,
+                ' In rewrite mode the reader's ID is appended as 16 uppercase hex digits,
                 ' zero-padded, e.g. 255 becomes 00000000000000FF.
-                If _isAlternateMode Then strEPC = strEPC + " * Reader $" & curTag.ID.ID.ToString("X16")
+                If _isRewriteMode Then strEPC = strEPC + " * Reader $" & curTag.ID.ID.ToString("X16")
                 NextTagIdValueLabel.Text = strEPC
                 [readOnly] = My.Settings.ViewOnlyMode <> 0
             Else
                 NextTagIdValueLabel.Text = "No Tag ID"
             End If
-            ItemNumLabel.Text = Nothing
-            ItemNumLabel.BackColor = SystemColors.Control
+            MessageValueLabel.Text = Nothing
+            MessageValueLabel.BackColor = SystemColors.Control
         Catch ex As Exception
-            ItemNumLabel.Text = ex.Message
-            ItemNumLabel.BackColor = Color.Red
+            MessageValueLabel.Text = ex.Message
+            MessageValueLabel.BackColor = Color.Red
         End Try
 
         ' A tag count of zero or less means no target, so only the running count is shown. With 3
@@ -78,15 +78,15 @@ Partial Public Class frmMain
         ' target, the remaining part is dropped.
         If _tagCount > 0 Then
             If _currentCount < _tagCount Then
-                CountLabel.Text = String.Format("Count: {0} of {1} ({2} remaining)", _currentCount, _tagCount, _tagCount - _currentCount)
+                CountStatusLabel.Text = String.Format("Count: {0} of {1} ({2} remaining)", _currentCount, _tagCount, _tagCount - _currentCount)
             Else
-                CountLabel.Text = String.Format("Count: {0} of {1}", _currentCount, _tagCount)
+                CountStatusLabel.Text = String.Format("Count: {0} of {1}", _currentCount, _tagCount)
             End If
         Else
-            CountLabel.Text = String.Format("Count: {0}", _currentCount)
+            CountStatusLabel.Text = String.Format("Count: {0}", _currentCount)
         End If
-        ' The second action button is enabled only in read-only mode.
-        ActionButton2.Enabled = [readOnly]
+        ' The write tag button is enabled only in read-only mode.
+        WriteTagButton.Enabled = [readOnly]
 
     End Sub 'RefreshTagDisplay
 
@@ -102,7 +102,7 @@ Partial Public Class frmMain
                 UpdateShiftStatus()
                 ' The tag display is refreshed only while the input box holds valid data. The
                 ' shift status is updated either way.
-                If _formValidator.ValidateForm(InputTextBox) Then
+                If _formValidator.ValidateForm(ItemNumberTextBox) Then
                     RefreshTagDisplay()
                 End If
             End If

@@ -58,8 +58,8 @@ Partial Public Class frmMain
                 Me.InventoryListView.Items.Insert(0, item)
                 ' This counter grows only when a new row is added, so the label shows distinct
                 ' tags, not total reads.
-                Me._elapsedSeconds += 1
-                Me.ReadTagCountLabel.Text = Me._elapsedSeconds.ToString()
+                Me._readTagCount += 1
+                Me.ReadTagCountLabel.Text = Me._readTagCount.ToString()
             End If
         Next
         Me.ResumeLayout()
@@ -144,11 +144,11 @@ Partial Public Class frmMain
     Private Sub SetScanning(ByVal scanning As Boolean)
         Me._isRunning = scanning
         If Me._isRunning Then
-            ' ActionButton2 is disabled while scanning. Remember whether it had focus so focus can
+            ' WriteTagButton is disabled while scanning. Remember whether it had focus so focus can
             ' be returned when scanning stops.
-            Me.ActionButton2.Tag = If(Me.ActionButton2.Focused, "Focused", "")
-        ElseIf Me.ActionButton2.Tag.ToString() = "Focused" Then
-            Me.ActionButton2.Focus()
+            Me.WriteTagButton.Tag = If(Me.WriteTagButton.Focused, "Focused", "")
+        ElseIf Me.WriteTagButton.Tag.ToString() = "Focused" Then
+            Me.WriteTagButton.Focus()
         End If
         Me.Cursor = If(Me._isRunning, Cursors.WaitCursor, Cursors.Default)
         Me.UpdateControlStates()
@@ -170,16 +170,16 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub UpdateControlStates()
-        Me.ActionButton.Text = If((Me._runMode = RunModes.TagInitialization), frmMain.Scan, frmMain.tx_ScanStart)
-        ' ActionButton and ReadTagsStartStopButton exclude each other: each is disabled in the
+        Me.TagInitStartStopButton.Text = If((Me._runMode = RunModes.TagInitialization), frmMain.ScanStop, frmMain.ScanStart)
+        ' TagInitStartStopButton and ReadTagsStartStopButton exclude each other: each is disabled in the
         ' other's run mode.
-        Me.ActionButton.Enabled = (Me._runMode <> RunModes.ReadTags AndAlso Me.IsReaderAvailable AndAlso Me._formValidator.IsValid)
+        Me.TagInitStartStopButton.Enabled = (Me._runMode <> RunModes.ReadTags AndAlso Me.IsReaderAvailable AndAlso Me._formValidator.IsValid)
         ' Inputs can be edited only while Idle.
-        Me.InputTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
-        Me.TagIdTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
-        Me.CountTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
-        Me.ActionButton2.Enabled = (Me._runMode = RunModes.Idle AndAlso Not Me._isRunning)
-        Me.ReadTagsStartStopButton.Text = If((Me._runMode = RunModes.ReadTags), frmMain.Scan, frmMain.tx_ScanStart)
+        Me.ItemNumberTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
+        Me.CommentTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
+        Me.QuantityTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
+        Me.WriteTagButton.Enabled = (Me._runMode = RunModes.Idle AndAlso Not Me._isRunning)
+        Me.ReadTagsStartStopButton.Text = If((Me._runMode = RunModes.ReadTags), frmMain.ScanStop, frmMain.ScanStart)
         Me.ReadTagsStartStopButton.Enabled = (Me._runMode <> RunModes.TagInitialization AndAlso Me.IsReaderAvailable)
     End Sub
 

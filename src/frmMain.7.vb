@@ -9,8 +9,8 @@ Partial Public Class frmMain
 
 
 #Region " Messages "
-    Public Const Scan As String = "Stop"
-    Public Const tx_ScanStart As String = "Start"
+    Public Const ScanStop As String = "Stop"
+    Public Const ScanStart As String = "Start"
     Private Const MsgbConfirmAppClose As String = "The application can't be closed while this activity runs: "
     Private Const RMT_TagInit As String = "Tag Initialization"
     Private Const RMT_ReadTags As String = "Read Tags"
@@ -34,7 +34,7 @@ Partial Public Class frmMain
     ''' Gives the labels that show values the background of an input field.
     ''' </summary>
     Private Sub ActiveLabelBackgroundColor()
-        For Each valueLabel As Label In New Label() {NextTagIdValueLabel, CountLabel2, ItemNameLabel, ItemNumLabel, DescriptionLabel, CountLabel}
+        For Each valueLabel As Label In New Label() {NextTagIdValueLabel, LastTagIdValueLabel, ResultValueLabel, MessageValueLabel, DescriptionLabel, CountStatusLabel}
             valueLabel.BackColor = SystemColors.Window
         Next
     End Sub

@@ -12,9 +12,9 @@ Partial Public Class frmMain
     Private _isRunning As Boolean
     Private _comment As String
     Private _tagCount As Integer
-    Private _isAlternateMode As Boolean
+    Private _isRewriteMode As Boolean
     Private _currentCount As Integer
-    Private _elapsedSeconds As Integer
+    Private _readTagCount As Integer
     Private _awc As CALVENEX96
 
     ''' <summary>

@@ -2,31 +2,31 @@ Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents ReadTagsStartStopButton As System.Windows.Forms.Button
-    Friend WithEvents InputTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ActionButton2 As System.Windows.Forms.Button
+    Friend WithEvents ItemNumberTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents WriteTagButton As System.Windows.Forms.Button
     Friend WithEvents ItemNumberLabel As System.Windows.Forms.Label
     Friend WithEvents MainStatusStrip As System.Windows.Forms.StatusStrip
     Friend WithEvents ReaderNameLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents NextTagIdLabel As System.Windows.Forms.Label
     Friend WithEvents OptionsButton As System.Windows.Forms.Button
-    Friend WithEvents ActionButton As System.Windows.Forms.Button
+    Friend WithEvents TagInitStartStopButton As System.Windows.Forms.Button
     Friend WithEvents CurrentShiftLabel As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents ItemNumLabel As System.Windows.Forms.Label
+    Friend WithEvents MessageValueLabel As System.Windows.Forms.Label
     Friend WithEvents ResultLabel As System.Windows.Forms.Label
     Friend WithEvents LastTagIdLabel As System.Windows.Forms.Label
-    Friend WithEvents ItemNameLabel As System.Windows.Forms.Label
+    Friend WithEvents ResultValueLabel As System.Windows.Forms.Label
     Friend WithEvents HostStatusLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents NextTagIdValueLabel As System.Windows.Forms.Label
-    Friend WithEvents CountLabel2 As System.Windows.Forms.Label
+    Friend WithEvents LastTagIdValueLabel As System.Windows.Forms.Label
     Friend WithEvents Separator1Label As System.Windows.Forms.Label
     Friend WithEvents Separator2Label As System.Windows.Forms.Label
-    Friend WithEvents TagIdTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents CommentTextBox As System.Windows.Forms.TextBox
     Friend WithEvents CommentLabel As System.Windows.Forms.Label
-    Friend WithEvents CountTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents QuantityTextBox As System.Windows.Forms.TextBox
     Friend WithEvents QuantityLabel As System.Windows.Forms.Label
-    Friend WithEvents CountLabel3 As System.Windows.Forms.Label
     Friend WithEvents CountLabel As System.Windows.Forms.Label
-    Friend WithEvents AutoReadCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents CountStatusLabel As System.Windows.Forms.Label
+    Friend WithEvents TagRewriteModeCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents ClearInventoryButton As System.Windows.Forms.Button
     Friend WithEvents InventoryColorUpdateTimer As System.Windows.Forms.Timer
     Friend WithEvents ModeTabs As System.Windows.Forms.TabControl

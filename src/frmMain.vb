@@ -38,7 +38,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Starts the next tag write while a run is on and no write is pending.
     ''' </summary>
-    Private WithEvents ReadTagsPollTimer As New System.Windows.Forms.Timer()
+    Private WithEvents TagWritePollTimer As New System.Windows.Forms.Timer()
 
     ''' <summary>
     ''' Starts as Idle until it is assigned, because a new Enum field holds 0.

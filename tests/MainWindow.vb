@@ -76,9 +76,9 @@ Public Class MainWindow
     End Function
 
     Public Sub EnterItem(ByVal item As String, ByVal comment As String, ByVal quantity As String)
-        Form.InputTextBox.Text = item
-        Form.TagIdTextBox.Text = comment
-        Form.CountTextBox.Text = quantity
+        Form.ItemNumberTextBox.Text = item
+        Form.CommentTextBox.Text = comment
+        Form.QuantityTextBox.Text = quantity
         Pump(50)
     End Sub
 
@@ -86,19 +86,19 @@ Public Class MainWindow
     ''' Brings one blank tag to the antenna, waits until the run has written it, and takes it away.
     ''' </summary>
     Public Function WriteOneTag(ByVal tid As String) As SimulatedTag
-        Dim before As String = Form.CountLabel.Text
+        Dim before As String = Form.CountStatusLabel.Text
         Dim tag = SimulatedField.AddTag(tid)
-        WaitUntil(Function() Form.CountLabel.Text <> before)
+        WaitUntil(Function() Form.CountStatusLabel.Text <> before)
         SimulatedField.RemoveTag(tag)
         Return tag
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Form.IsDisposed Then
-        ElseIf Form.ModeTabs.SelectedTab Is Form.ReadTagsTab AndAlso Form.ReadTagsStartStopButton.Text = frmMain.Scan Then
+        ElseIf Form.ModeTabs.SelectedTab Is Form.ReadTagsTab AndAlso Form.ReadTagsStartStopButton.Text = frmMain.ScanStop Then
             Form.ReadTagsStartStopButton.PerformClick()
-        ElseIf Form.ActionButton.Text = frmMain.Scan Then
-            Form.ActionButton.PerformClick()
+        ElseIf Form.TagInitStartStopButton.Text = frmMain.ScanStop Then
+            Form.TagInitStartStopButton.PerformClick()
         End If
         Form.Close()
         Form.Dispose()

@@ -16,7 +16,7 @@ Public Class ReadTagsTests
             Dim blank = SimulatedField.AddTag("E200000000000052")
             form.ModeTabs.SelectedTab = form.ReadTagsTab
             form.ReadTagsStartStopButton.PerformClick()
-            Assert.False(form.ActionButton.Enabled)
+            Assert.False(form.TagInitStartStopButton.Enabled)
 
             MainWindow.WaitUntil(Function() form.InventoryListView.Items.Count = 2 AndAlso CInt(Row(form, known.EPCString).SubItems(2).Text) > 2)
             Assert.Equal("Tall pantry cabinet", Row(form, known.EPCString).SubItems(1).Text)

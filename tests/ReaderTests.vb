@@ -87,7 +87,7 @@ Public Class ReaderTests
             Assert.Equal(Color.White, window.Form.ReaderNameLabel.BackColor)
             window.EnterItem("A1234567", "lot 1", "1")
             Assert.NotEqual("", window.Form.DescriptionLabel.Text)
-            Assert.False(window.Form.ActionButton.Enabled)
+            Assert.False(window.Form.TagInitStartStopButton.Enabled)
         End Using
     End Sub
 

@@ -69,7 +69,7 @@ Public Class ShiftTests
         Using window As New MainWindow()
             Dim form = window.Form
             window.EnterItem("A1234567", "lot 8", "2")
-            form.ActionButton.PerformClick()
+            form.TagInitStartStopButton.PerformClick()
 
             Dim message = MainWindow.AnswerDialog(Sub() form.Close())
             Assert.NotNull(message)
@@ -77,7 +77,7 @@ Public Class ShiftTests
             form.ModeTabs.SelectedTab = form.ReadTagsTab
             Assert.Same(form.TagInitializationTab, form.ModeTabs.SelectedTab)
 
-            form.ActionButton.PerformClick()
+            form.TagInitStartStopButton.PerformClick()
             Dim state = form.WindowState
             Dim location = If(state = FormWindowState.Normal, form.Location, form.RestoreBounds.Location)
             Tag_Initializer.My.MySettings.Default.Location = Point.Empty

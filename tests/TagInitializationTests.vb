@@ -13,18 +13,18 @@ Public Class TagInitializationTests
         Using window As New MainWindow()
             Dim form = window.Form
             window.EnterItem("A1234567", "lot 2", "3")
-            form.ActionButton.PerformClick()
-            Assert.Equal(frmMain.Scan, form.ActionButton.Text)
+            form.TagInitStartStopButton.PerformClick()
+            Assert.Equal(frmMain.ScanStop, form.TagInitStartStopButton.Text)
 
             Dim serials = {"E200000000000021", "E200000000000022", "E200000000000023"}.
                 Select(Function(tid) Decode(window.WriteOneTag(tid))).Select(Function(t) CInt(t.SerialNo)).ToList()
 
             Assert.Equal({serials(0) + 1, serials(0) + 2}, {serials(1), serials(2)})
-            MainWindow.WaitUntil(Function() form.ActionButton.Text = frmMain.tx_ScanStart)
-            Assert.Equal("Count: 3 of 3", form.CountLabel.Text)
+            MainWindow.WaitUntil(Function() form.TagInitStartStopButton.Text = frmMain.ScanStart)
+            Assert.Equal("Count: 3 of 3", form.CountStatusLabel.Text)
             Assert.StartsWith("Items Processed: 3 ", form.CurrentShiftLabel.Text)
-            Assert.Equal("", form.InputTextBox.Text)
-            Assert.Equal("", form.CountTextBox.Text)
+            Assert.Equal("", form.ItemNumberTextBox.Text)
+            Assert.Equal("", form.QuantityTextBox.Text)
         End Using
     End Sub
 
@@ -33,10 +33,10 @@ Public Class TagInitializationTests
         Using window As New MainWindow()
             For Each quantity In {"0", "abc", "1000", ""}
                 window.EnterItem("A1234567", "lot 3", quantity)
-                Assert.False(window.Form.ActionButton.Enabled, quantity)
+                Assert.False(window.Form.TagInitStartStopButton.Enabled, quantity)
             Next
             window.EnterItem("A1234567", "lot 3", "999")
-            Assert.True(window.Form.ActionButton.Enabled)
+            Assert.True(window.Form.TagInitStartStopButton.Enabled)
         End Using
     End Sub
 
@@ -45,12 +45,12 @@ Public Class TagInitializationTests
         Using window As New MainWindow()
             Dim form = window.Form
             window.EnterItem("A1234567", "lot 5", "3")
-            form.ActionButton.PerformClick()
+            form.TagInitStartStopButton.PerformClick()
             window.WriteOneTag("E200000000000031")
-            form.ActionButton.PerformClick()
+            form.TagInitStartStopButton.PerformClick()
 
-            Assert.Equal(frmMain.tx_ScanStart, form.ActionButton.Text)
-            Assert.Equal("Count: 1 of 3 (2 remaining)", form.CountLabel.Text)
+            Assert.Equal(frmMain.ScanStart, form.TagInitStartStopButton.Text)
+            Assert.Equal("Count: 1 of 3 (2 remaining)", form.CountStatusLabel.Text)
             Dim late = SimulatedField.AddTag("E200000000000032")
             MainWindow.Pump(500)
             Assert.Equal(New String("0"c, 24), late.EPCString)
@@ -62,18 +62,18 @@ Public Class TagInitializationTests
         Using window As New MainWindow()
             Dim form = window.Form
             window.EnterItem("A1234567", "lot 6", "1")
-            form.ActionButton.PerformClick()
+            form.TagInitStartStopButton.PerformClick()
             Dim written = window.WriteOneTag("E200000000000041")
             Dim before = Decode(written)
-            MainWindow.WaitUntil(Function() form.ActionButton.Text = frmMain.tx_ScanStart)
+            MainWindow.WaitUntil(Function() form.TagInitStartStopButton.Text = frmMain.ScanStart)
 
-            MainWindow.AnswerDialog(Sub() form.AutoReadCheckBox.Checked = True, "wrong")
-            Assert.False(form.AutoReadCheckBox.Checked)
-            MainWindow.AnswerDialog(Sub() form.AutoReadCheckBox.Checked = True, MainWindow.Password)
-            Assert.True(form.AutoReadCheckBox.Checked)
+            MainWindow.AnswerDialog(Sub() form.TagRewriteModeCheckBox.Checked = True, "wrong")
+            Assert.False(form.TagRewriteModeCheckBox.Checked)
+            MainWindow.AnswerDialog(Sub() form.TagRewriteModeCheckBox.Checked = True, MainWindow.Password)
+            Assert.True(form.TagRewriteModeCheckBox.Checked)
 
             window.EnterItem("B2345678", "lot 6", "1")
-            form.ActionButton.PerformClick()
+            form.TagInitStartStopButton.PerformClick()
             Dim again = SimulatedField.AddTag(written.TIDString, written.EPCString)
             MainWindow.WaitUntil(Function() Decode(again).ItemCode = 2345678UI)
             Assert.Equal(before.SerialNo, Decode(again).SerialNo)
