@@ -4,11 +4,11 @@ Partial Class frmOptions
     Friend WithEvents OptionsTree As System.Windows.Forms.TreeView
     Friend WithEvents HeaderLabel As System.Windows.Forms.Label
     Friend WithEvents SubtitleLabel As System.Windows.Forms.Label
-    Friend WithEvents ApplyButton2 As System.Windows.Forms.Button
-    Friend WithEvents CancelButton As System.Windows.Forms.Button
+    Friend WithEvents OkButton As System.Windows.Forms.Button
+    Friend WithEvents CancelOptionsButton As System.Windows.Forms.Button
     Friend WithEvents ContentPanel As System.Windows.Forms.Panel
-    Friend WithEvents FooterPanel As System.Windows.Forms.Panel
-    Friend WithEvents RightPanel As System.Windows.Forms.Panel
+    Friend WithEvents PagesPanel As System.Windows.Forms.Panel
+    Friend WithEvents EmailNotificationPanel As System.Windows.Forms.Panel
     Friend WithEvents EnableTagsCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents TagPrefixLabel As System.Windows.Forms.Label
     Friend WithEvents TagPrefixTextBox As System.Windows.Forms.TextBox
@@ -20,39 +20,39 @@ Partial Class frmOptions
     Friend WithEvents ExtensionTextBox As System.Windows.Forms.TextBox
     Friend WithEvents BrowseButton As System.Windows.Forms.Button
     Friend WithEvents DelimiterLabel As System.Windows.Forms.Label
-    Friend WithEvents DelimiterTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ApplyButton As System.Windows.Forms.Button
+    Friend WithEvents SQLConnectionStringTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SQLTestButton As System.Windows.Forms.Button
     Friend WithEvents ButtonsPanel As System.Windows.Forms.Panel
     Friend WithEvents PreviewPanel As System.Windows.Forms.Panel
-    Friend WithEvents ResetButton As System.Windows.Forms.Button
+    Friend WithEvents TestConnectionButton As System.Windows.Forms.Button
     Friend WithEvents StartDateLabel As System.Windows.Forms.Label
     Friend WithEvents DatePanel As System.Windows.Forms.Panel
     Friend WithEvents EndDateLabel As System.Windows.Forms.Label
     Friend WithEvents CategoryLabel As System.Windows.Forms.Label
     Friend WithEvents ModeLabel As System.Windows.Forms.Label
-    Friend WithEvents StartDatePicker As System.Windows.Forms.DateTimePicker
-    Friend WithEvents EndDatePicker As System.Windows.Forms.DateTimePicker
-    Friend WithEvents DueDatePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Shift3StartTimePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Shift2StartTimePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Shift1StartTimePicker As System.Windows.Forms.DateTimePicker
     Friend WithEvents ReportDateLabel As System.Windows.Forms.Label
-    Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents HostIPAdrsTextBox As System.Windows.Forms.TextBox
     Friend WithEvents SearchLabel As System.Windows.Forms.Label
-    Friend WithEvents EmailTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents StationNameTextBox As System.Windows.Forms.TextBox
     Friend WithEvents FilterPanel As System.Windows.Forms.Panel
     Friend WithEvents FilterLabel As System.Windows.Forms.Label
-    Friend WithEvents LimitTextBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents IntervalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents PlantCodeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MfrCodeTextBox As System.Windows.Forms.TextBox
     Friend WithEvents ValueLabel As System.Windows.Forms.Label
     Friend WithEvents KeyLabel As System.Windows.Forms.Label
     Friend WithEvents PrefixLabel As System.Windows.Forms.Label
-    Friend WithEvents CommentTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents CategoryComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents GroupComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents StationIdTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FilterValueComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Rg900SerialNumberComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents GroupLabel As System.Windows.Forms.Label
     Friend WithEvents InfoLabel As System.Windows.Forms.Label
     Friend WithEvents OptionsPanel As System.Windows.Forms.Panel
     Friend WithEvents NoteLabel As System.Windows.Forms.Label
-    Friend WithEvents ColorTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents NewPasswordTextBox As System.Windows.Forms.TextBox
     Friend WithEvents ColorLabel As System.Windows.Forms.Label
     Friend WithEvents ConfirmPasswordTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents CloseButton As System.Windows.Forms.Button
+    Friend WithEvents SetNewPasswordButton As System.Windows.Forms.Button
 End Class

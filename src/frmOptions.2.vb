@@ -4,16 +4,15 @@ Partial Public Class frmOptions
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents Rg900PowerLabel As System.Windows.Forms.Label
-    Friend WithEvents LimitTextBox As System.Windows.Forms.TextBox
     Friend WithEvents Rg900PowerUoMLabel As System.Windows.Forms.Label
 
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         MyBase.OnLoad(e)
 
-        Me.OptionsTree.Nodes.RemoveByKey(GetPanelName(Me.RightPanel))
+        Me.OptionsTree.Nodes.RemoveByKey(GetPanelName(Me.EmailNotificationPanel))
         Dim devices As List(Of RenleTro.FTDI.FTDI.DeviceInfo)
         Dim ctl As System.Windows.Forms.Control
-        For Each ctl In Me.FooterPanel.Controls
+        For Each ctl In Me.PagesPanel.Controls
             ctl.Enabled = (Me._isReadOnly = False)
             ctl.Hide()
         Next
@@ -26,26 +25,26 @@ Partial Public Class frmOptions
         Me.OptionsTree.ExpandAll()
 
         'Get all the 900 targets.
-        Me.GroupComboBox.Items.Clear()
+        Me.Rg900SerialNumberComboBox.Items.Clear()
         devices = Nothing
         Dim res As RenleTro.FTDI.FTDI.StatusCode = RenleTro.FTDI.FTDI.StatusCode.FT_OK
         If RenleTro.FTDI.FTDI.GetDevices(devices, res) Then
             For Each d As RenleTro.FTDI.FTDI.DeviceInfo In devices
                 If d.ID = RenleTro.FTDI.FTDI.DeviceInfo.DeviceID.FT232R_USB_UART Then
-                    Me.GroupComboBox.SelectedIndex = Me.GroupComboBox.Items.Add(d.SerialNumber)
+                    Me.Rg900SerialNumberComboBox.SelectedIndex = Me.Rg900SerialNumberComboBox.Items.Add(d.SerialNumber)
                 End If
             Next
         End If
 
-        Me.CategoryComboBox.Items.Clear()
+        Me.FilterValueComboBox.Items.Clear()
         For Each fv As CALVENEX.FilterValues In [Enum].GetValues(GetType(CALVENEX.FilterValues))
             If Not String.Equals(fv.ToString(), "bank_select_active") Then
-                Dim index As Integer = Me.CategoryComboBox.Items.Add(String.Format("{0:D}", fv))
+                Dim index As Integer = Me.FilterValueComboBox.Items.Add(String.Format("{0:D}", fv))
             End If
         Next
 
         Me._validator = New RenleTro.Windows.Forms.FormValidator()
-        Me._validator.MovingFocusToControl = AddressOf mValidator_MovingFocusToControl
+        Me._validator.MovingFocusToControl = AddressOf OnValidatorMovingFocusToControl
         Me.LoadSettingsIntoControls()
     End Sub
 
@@ -53,13 +52,13 @@ Partial Public Class frmOptions
         Me.ShowPage(e.Node)
     End Sub
 
-    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
+    Private Sub OnSetNewPasswordClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetNewPasswordButton.Click
         If EncryptString(Trim(Me.CurrentPasswordTextBox.Text)) = My.Settings.InstalledResourceCode Then
-            If Me.ColorTextBox.Text = Me.ConfirmPasswordTextBox.Text Then
-                My.Settings.InstalledResourceCode = EncryptString(Trim(Me.ColorTextBox.Text))
+            If Me.NewPasswordTextBox.Text = Me.ConfirmPasswordTextBox.Text Then
+                My.Settings.InstalledResourceCode = EncryptString(Trim(Me.NewPasswordTextBox.Text))
                 My.Settings.Save()
                 Me.CurrentPasswordTextBox.Text = Nothing
-                Me.ColorTextBox.Text = Nothing
+                Me.NewPasswordTextBox.Text = Nothing
                 Me.ConfirmPasswordTextBox.Text = Nothing
             Else
                 Dim result As System.Windows.Forms.DialogResult = MessageBox.Show("", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -69,13 +68,13 @@ Partial Public Class frmOptions
         End If
     End Sub
 
-    Private Sub RefreshApplyState(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
-        Me.ApplyButton.Enabled = False
-        Me.SaveTag()
-        Me.ApplyButton.Enabled = True
+    Private Sub OnSQLTestClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SQLTestButton.Click
+        Me.SQLTestButton.Enabled = False
+        Me.TestSQLConnection()
+        Me.SQLTestButton.Enabled = True
     End Sub
 
-    Private Sub OnOkClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyButton2.Click
+    Private Sub OnOkClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         If Me.ValidateInput() Then
             'Everything is OK, use the selected values.
             Me.SaveSettings()
@@ -83,27 +82,27 @@ Partial Public Class frmOptions
         End If
     End Sub
 
-    Private Sub OnCancelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+    Private Sub OnCancelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelOptionsButton.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 
-    Public Sub mValidator_MovingFocusToControl(ByVal Ctrl As System.Windows.Forms.Control)
+    Public Sub OnValidatorMovingFocusToControl(ByVal Ctrl As System.Windows.Forms.Control)
         Me.ShowPage(TryCast(Ctrl.Parent, System.Windows.Forms.Panel), Nothing)
     End Sub
 
     Private Sub LoadSettingsIntoControls()
-        Me._validator.AddTextFunc(Me.NameTextBox, My.Settings.HostIPAdrs)
-        Me.EmailTextBox.Text = My.Settings.StationName
-        Me.CategoryComboBox.SelectedIndex = My.Settings.CALVENEX96_FilterValue
-        Me.IntervalTextBox.Text = My.Settings.CALVENEX96_MfrCode.ToString()
-        Me._validator.AddNumberFunc(Me.LimitTextBox2, My.Settings.CALVENEX96_PlantCode, 0UI, 255UI, True, True)
-        Me._validator.AddNumberFunc(Me.CommentTextBox, My.Settings.CALVENEX96_StationId, 0UI, 255UI, True, True)
-        Me.DueDatePicker.Value = Now.Date.Add(My.Settings.Shift1StartTime)
-        Me.EndDatePicker.Value = Now.Date.Add(My.Settings.Shift2StartTime)
-        Me.StartDatePicker.Value = Now.Date.Add(My.Settings.Shift3StartTime)
-        Me.GroupComboBox.SelectedIndex = Me.GroupComboBox.FindStringExact(My.Settings.RG900_SerialNumber)
-        Me._validator.AddNumberFunc(Me.LimitTextBox, My.Settings.RG900_TxPower_dBm, 0, 0, 255, True, False)
-        Me._validator.AddTextFunc(Me.DelimiterTextBox, Trim(My.Settings.HostDBConnectionString))
-        Me._errorMessage = Trim(Me.DelimiterTextBox.Text)
+        Me._validator.AddTextFunc(Me.HostIPAdrsTextBox, My.Settings.HostIPAdrs)
+        Me.StationNameTextBox.Text = My.Settings.StationName
+        Me.FilterValueComboBox.SelectedIndex = My.Settings.CALVENEX96_FilterValue
+        Me.MfrCodeTextBox.Text = My.Settings.CALVENEX96_MfrCode.ToString()
+        Me._validator.AddNumberFunc(Me.PlantCodeTextBox, My.Settings.CALVENEX96_PlantCode, 0UI, 255UI, True, True)
+        Me._validator.AddNumberFunc(Me.StationIdTextBox, My.Settings.CALVENEX96_StationId, 0UI, 255UI, True, True)
+        Me.Shift1StartTimePicker.Value = Now.Date.Add(My.Settings.Shift1StartTime)
+        Me.Shift2StartTimePicker.Value = Now.Date.Add(My.Settings.Shift2StartTime)
+        Me.Shift3StartTimePicker.Value = Now.Date.Add(My.Settings.Shift3StartTime)
+        Me.Rg900SerialNumberComboBox.SelectedIndex = Me.Rg900SerialNumberComboBox.FindStringExact(My.Settings.RG900_SerialNumber)
+        Me._validator.AddNumberFunc(Me.Rg900PowerTextBox, My.Settings.RG900_TxPower_dBm, 0, 0, 255, True, False)
+        Me._validator.AddTextFunc(Me.SQLConnectionStringTextBox, Trim(My.Settings.HostDBConnectionString))
+        Me._testedConnectionString = Trim(Me.SQLConnectionStringTextBox.Text)
     End Sub
 End Class

@@ -10,63 +10,63 @@ Partial Public Class frmOptions
     ''' </summary>
     Private Function ValidateInput() As Boolean
 
-        If Not _validator.IsValid(NameTextBox) Then
+        If Not _validator.IsValid(HostIPAdrsTextBox) Then
 
             ' This check fails whichever button is pressed.
-            MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidHeaderLength_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidHeaderLength_Caption, MessageBoxButtons.YesNo, MessageBoxIcon.Error)
+            MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidHostAddress_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidHostAddress_Caption, MessageBoxButtons.YesNo, MessageBoxIcon.Error)
             OptionsTree.SelectedNode = OptionsTree.Nodes("nodBasicOptions")
-            NameTextBox.Focus()
+            HostIPAdrsTextBox.Focus()
             Return False
 
         End If
 
-        If Not _validator.IsValid(CommentTextBox) Then
+        If Not _validator.IsValid(StationIdTextBox) Then
 
             ' The check fails whichever button is pressed; answering Cancel leaves the focus where it is.
-            If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.OKCancel, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.Cancel Then
+            If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidStationId_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidSetting_Caption, MessageBoxButtons.OKCancel, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.Cancel Then
                 OptionsTree.SelectedNode = OptionsTree.Nodes("nodBasicOptions")
-                CommentTextBox.Focus()
+                StationIdTextBox.Focus()
             End If
             Return False
 
         End If
 
         ' ValidateForm shows the page of an invalid box and moves the focus to it.
-        If Not _validator.ValidateForm(LimitTextBox2) OrElse Not _validator.ValidateForm(LimitTextBox) Then
+        If Not _validator.ValidateForm(PlantCodeTextBox) OrElse Not _validator.ValidateForm(Rg900PowerTextBox) Then
 
-            MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidLimit_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidNumber_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidSetting_Caption, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
 
         End If
 
         ' Only index 0 is rejected here.
-        If CategoryComboBox.SelectedIndex = 0 Then
+        If FilterValueComboBox.SelectedIndex = 0 Then
 
-            If MessageBox.Show(Me, My.Resources.pnlBasicOptions_MessageBox_InvalidTagTech_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.OKCancel, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.Cancel Then
+            If MessageBox.Show(Me, My.Resources.pnlBasicOptions_MessageBox_InvalidFilterValue_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidSetting_Caption, MessageBoxButtons.OKCancel, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.Cancel Then
                 OptionsTree.SelectedNode = OptionsTree.Nodes("nodTagOptions")
-                CategoryComboBox.Focus()
+                FilterValueComboBox.Focus()
                 Return False
             End If
 
         End If
 
-        If DelimiterTextBox.Text.Trim() = "" Then
+        If SQLConnectionStringTextBox.Text.Trim() = "" Then
 
             ' Answering No skips this check and goes on to the next.
-            If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidTagStart_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.YesNo, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.No Then
+            If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_EmptyConnectionString_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidSetting_Caption, MessageBoxButtons.YesNo, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.No Then
                 OptionsTree.SelectedNode = OptionsTree.Nodes("nodFileOptions")
-                DelimiterTextBox.Focus()
+                SQLConnectionStringTextBox.Focus()
                 Return False
             End If
 
         End If
 
         ' Compared case-insensitively under Option Compare Text with the text loaded or last tested.
-        If DelimiterTextBox.Text.Trim() <> _errorMessage Then
+        If SQLConnectionStringTextBox.Text.Trim() <> _testedConnectionString Then
 
-            If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_InvalidTagLength_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidDossierID_Caption, MessageBoxButtons.YesNo, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.No Then
+            If MessageBox.Show(My.Resources.pnlBasicOptions_MessageBox_UntestedConnectionString_Text, My.Resources.pnlBasicOptions_MessageBox_InvalidSetting_Caption, MessageBoxButtons.YesNo, MessageBoxIcon.Error) <> Windows.Forms.DialogResult.No Then
                 OptionsTree.SelectedNode = OptionsTree.Nodes("nodFileOptions")
-                DelimiterTextBox.Focus()
+                SQLConnectionStringTextBox.Focus()
                 Return False
             End If
 
@@ -82,20 +82,20 @@ Partial Public Class frmOptions
 
     Private Sub SaveSettings()
 
-        My.Settings.HostIPAdrs = NameTextBox.Text
-        My.Settings.StationName = EmailTextBox.Text
-        My.Settings.CALVENEX96_FilterValue = CByte(CategoryComboBox.SelectedIndex)
+        My.Settings.HostIPAdrs = HostIPAdrsTextBox.Text
+        My.Settings.StationName = StationNameTextBox.Text
+        My.Settings.CALVENEX96_FilterValue = CByte(FilterValueComboBox.SelectedIndex)
         ' ValidateInput has checked the number boxes, so CInt and CLng get numbers in range; CByte
         ' needs an index from 0 to 255.
-        My.Settings.CALVENEX96_PlantCode = CInt(LimitTextBox2.Text)
-        My.Settings.CALVENEX96_StationId = CInt(CommentTextBox.Text)
+        My.Settings.CALVENEX96_PlantCode = CInt(PlantCodeTextBox.Text)
+        My.Settings.CALVENEX96_StationId = CInt(StationIdTextBox.Text)
         ' Only the time of day is stored; the picker's date part is dropped.
-        My.Settings.Shift1StartTime = RoundTimeSpan(DueDatePicker.Value.TimeOfDay)
-        My.Settings.Shift2StartTime = RoundTimeSpan(EndDatePicker.Value.TimeOfDay)
-        My.Settings.Shift3StartTime = RoundTimeSpan(StartDatePicker.Value.TimeOfDay)
-        My.Settings.RG900_SerialNumber = GroupComboBox.Text
-        My.Settings.RG900_TxPower_dBm = CLng(LimitTextBox.Text)
-        My.Settings.HostDBConnectionString = DelimiterTextBox.Text.Trim()
+        My.Settings.Shift1StartTime = RoundTimeSpan(Shift1StartTimePicker.Value.TimeOfDay)
+        My.Settings.Shift2StartTime = RoundTimeSpan(Shift2StartTimePicker.Value.TimeOfDay)
+        My.Settings.Shift3StartTime = RoundTimeSpan(Shift3StartTimePicker.Value.TimeOfDay)
+        My.Settings.RG900_SerialNumber = Rg900SerialNumberComboBox.Text
+        My.Settings.RG900_TxPower_dBm = CLng(Rg900PowerTextBox.Text)
+        My.Settings.HostDBConnectionString = SQLConnectionStringTextBox.Text.Trim()
         ' Without Save the values last only for this session.
         My.Settings.Save()
 
@@ -111,12 +111,12 @@ Partial Public Class frmOptions
     ''' <summary>
     ''' Tests the host database connection string in the field by opening a connection with it.
     ''' </summary>
-    Private Sub SaveTag()
+    Private Sub TestSQLConnection()
         Try
-            Using connection As New System.Data.SqlClient.SqlConnection(DelimiterTextBox.Text.Trim())
+            Using connection As New System.Data.SqlClient.SqlConnection(SQLConnectionStringTextBox.Text.Trim())
                 connection.Open()
             End Using
-            _errorMessage = DelimiterTextBox.Text.Trim()
+            _testedConnectionString = SQLConnectionStringTextBox.Text.Trim()
             MessageBox.Show("The connection to the host database succeeded.", HeaderLabel.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show(ex.Message, HeaderLabel.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -132,7 +132,7 @@ Partial Public Class frmOptions
 
         ' Node names map to panel names by swapping the three-letter prefix, so "nodFileOptions"
         ' finds "pnlFileOptions". A node name shorter than three characters makes Substring throw.
-        Dim panel As Panel = TryCast(FindControlByName(FooterPanel, "pnl" & node.Name.Substring(3)), Panel)
+        Dim panel As Panel = TryCast(FindControlByName(PagesPanel, "pnl" & node.Name.Substring(3)), Panel)
         ShowPage(panel, node)
     End Sub
 

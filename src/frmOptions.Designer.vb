@@ -19,52 +19,52 @@ Partial Class frmOptions
         Me.OptionsTree = New System.Windows.Forms.TreeView
         Me.HeaderLabel = New System.Windows.Forms.Label
         Me.SubtitleLabel = New System.Windows.Forms.Label
-        Me.ApplyButton2 = New System.Windows.Forms.Button
-        Me.CancelButton = New System.Windows.Forms.Button
+        Me.OkButton = New System.Windows.Forms.Button
+        Me.CancelOptionsButton = New System.Windows.Forms.Button
         Me.ContentPanel = New System.Windows.Forms.Panel
         Me.DelimiterLabel = New System.Windows.Forms.Label
-        Me.DelimiterTextBox = New System.Windows.Forms.TextBox
-        Me.ApplyButton = New System.Windows.Forms.Button
-        Me.FooterPanel = New System.Windows.Forms.Panel
+        Me.SQLConnectionStringTextBox = New System.Windows.Forms.TextBox
+        Me.SQLTestButton = New System.Windows.Forms.Button
+        Me.PagesPanel = New System.Windows.Forms.Panel
         Me.PreviewPanel = New System.Windows.Forms.Panel
         Me.StartDateLabel = New System.Windows.Forms.Label
-        Me.GroupComboBox = New System.Windows.Forms.ComboBox
+        Me.Rg900SerialNumberComboBox = New System.Windows.Forms.ComboBox
         Me.Rg900PowerLabel = New System.Windows.Forms.Label
-        Me.LimitTextBox = New System.Windows.Forms.TextBox
+        Me.Rg900PowerTextBox = New System.Windows.Forms.TextBox
         Me.Rg900PowerUoMLabel = New System.Windows.Forms.Label
-        Me.ResetButton = New System.Windows.Forms.Button
+        Me.TestConnectionButton = New System.Windows.Forms.Button
         Me.InfoLabel = New System.Windows.Forms.Label
         Me.GroupLabel = New System.Windows.Forms.Label
         Me.OptionsPanel = New System.Windows.Forms.Panel
         Me.CurrentPasswordLabel = New System.Windows.Forms.Label
         Me.CurrentPasswordTextBox = New System.Windows.Forms.TextBox
         Me.NoteLabel = New System.Windows.Forms.Label
-        Me.ColorTextBox = New System.Windows.Forms.TextBox
+        Me.NewPasswordTextBox = New System.Windows.Forms.TextBox
         Me.ColorLabel = New System.Windows.Forms.Label
         Me.ConfirmPasswordTextBox = New System.Windows.Forms.TextBox
-        Me.CloseButton = New System.Windows.Forms.Button
+        Me.SetNewPasswordButton = New System.Windows.Forms.Button
         Me.FilterPanel = New System.Windows.Forms.Panel
         Me.FilterLabel = New System.Windows.Forms.Label
-        Me.CategoryComboBox = New System.Windows.Forms.ComboBox
+        Me.FilterValueComboBox = New System.Windows.Forms.ComboBox
         Me.KeyLabel = New System.Windows.Forms.Label
-        Me.IntervalTextBox = New System.Windows.Forms.TextBox
+        Me.MfrCodeTextBox = New System.Windows.Forms.TextBox
         Me.ValueLabel = New System.Windows.Forms.Label
-        Me.LimitTextBox2 = New System.Windows.Forms.TextBox
+        Me.PlantCodeTextBox = New System.Windows.Forms.TextBox
         Me.PrefixLabel = New System.Windows.Forms.Label
-        Me.CommentTextBox = New System.Windows.Forms.TextBox
+        Me.StationIdTextBox = New System.Windows.Forms.TextBox
         Me.DatePanel = New System.Windows.Forms.Panel
         Me.ModeLabel = New System.Windows.Forms.Label
-        Me.DueDatePicker = New System.Windows.Forms.DateTimePicker
+        Me.Shift1StartTimePicker = New System.Windows.Forms.DateTimePicker
         Me.CategoryLabel = New System.Windows.Forms.Label
-        Me.EndDatePicker = New System.Windows.Forms.DateTimePicker
+        Me.Shift2StartTimePicker = New System.Windows.Forms.DateTimePicker
         Me.EndDateLabel = New System.Windows.Forms.Label
-        Me.StartDatePicker = New System.Windows.Forms.DateTimePicker
+        Me.Shift3StartTimePicker = New System.Windows.Forms.DateTimePicker
         Me.ButtonsPanel = New System.Windows.Forms.Panel
         Me.ReportDateLabel = New System.Windows.Forms.Label
-        Me.NameTextBox = New System.Windows.Forms.TextBox
+        Me.HostIPAdrsTextBox = New System.Windows.Forms.TextBox
         Me.SearchLabel = New System.Windows.Forms.Label
-        Me.EmailTextBox = New System.Windows.Forms.TextBox
-        Me.RightPanel = New System.Windows.Forms.Panel
+        Me.StationNameTextBox = New System.Windows.Forms.TextBox
+        Me.EmailNotificationPanel = New System.Windows.Forms.Panel
         Me.EnableTagsCheckBox = New System.Windows.Forms.CheckBox
         Me.TagPrefixLabel = New System.Windows.Forms.Label
         Me.TagPrefixTextBox = New System.Windows.Forms.TextBox
@@ -76,13 +76,13 @@ Partial Class frmOptions
         Me.ExtensionTextBox = New System.Windows.Forms.TextBox
         Me.BrowseButton = New System.Windows.Forms.Button
         Me.ContentPanel.SuspendLayout()
-        Me.FooterPanel.SuspendLayout()
+        Me.PagesPanel.SuspendLayout()
         Me.PreviewPanel.SuspendLayout()
         Me.OptionsPanel.SuspendLayout()
         Me.FilterPanel.SuspendLayout()
         Me.DatePanel.SuspendLayout()
         Me.ButtonsPanel.SuspendLayout()
-        Me.RightPanel.SuspendLayout()
+        Me.EmailNotificationPanel.SuspendLayout()
         Me.SuspendLayout()
         '
         'OptionsTree
@@ -136,32 +136,32 @@ Partial Class frmOptions
         Me.SubtitleLabel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2268), ConstantProvider.GetInt32(2272))
         Me.SubtitleLabel.TabIndex = ConstantProvider.GetInt32(2276)
         '
-        'ApplyButton2
+        'OkButton
         '
-        Me.ApplyButton2.Anchor = CType(ConstantProvider.GetInt32(2280), System.Windows.Forms.AnchorStyles)
-        Me.ApplyButton2.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2284), ConstantProvider.GetInt32(2288))
-        Me.ApplyButton2.Name = ResourceText.GetString(260)
-        Me.ApplyButton2.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2292), ConstantProvider.GetInt32(2296))
-        Me.ApplyButton2.TabIndex = ConstantProvider.GetInt32(2300)
-        Me.ApplyButton2.Text = ResourceText.GetString(271)
-        Me.ApplyButton2.UseVisualStyleBackColor = ConstantProvider.GetInt32(2304) <> 0
+        Me.OkButton.Anchor = CType(ConstantProvider.GetInt32(2280), System.Windows.Forms.AnchorStyles)
+        Me.OkButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2284), ConstantProvider.GetInt32(2288))
+        Me.OkButton.Name = ResourceText.GetString(260)
+        Me.OkButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2292), ConstantProvider.GetInt32(2296))
+        Me.OkButton.TabIndex = ConstantProvider.GetInt32(2300)
+        Me.OkButton.Text = ResourceText.GetString(271)
+        Me.OkButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(2304) <> 0
         '
-        'CancelButton
+        'CancelOptionsButton
         '
-        Me.CancelButton.Anchor = CType(ConstantProvider.GetInt32(2308), System.Windows.Forms.AnchorStyles)
-        Me.CancelButton.DialogResult = CType(ConstantProvider.GetInt32(2312), System.Windows.Forms.DialogResult)
-        Me.CancelButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2316), ConstantProvider.GetInt32(2320))
-        Me.CancelButton.Name = ResourceText.GetString(278)
-        Me.CancelButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2324), ConstantProvider.GetInt32(2328))
-        Me.CancelButton.TabIndex = ConstantProvider.GetInt32(2332)
-        Me.CancelButton.Text = ResourceText.GetString(297)
-        Me.CancelButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(2336) <> 0
+        Me.CancelOptionsButton.Anchor = CType(ConstantProvider.GetInt32(2308), System.Windows.Forms.AnchorStyles)
+        Me.CancelOptionsButton.DialogResult = CType(ConstantProvider.GetInt32(2312), System.Windows.Forms.DialogResult)
+        Me.CancelOptionsButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2316), ConstantProvider.GetInt32(2320))
+        Me.CancelOptionsButton.Name = ResourceText.GetString(278)
+        Me.CancelOptionsButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2324), ConstantProvider.GetInt32(2328))
+        Me.CancelOptionsButton.TabIndex = ConstantProvider.GetInt32(2332)
+        Me.CancelOptionsButton.Text = ResourceText.GetString(297)
+        Me.CancelOptionsButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(2336) <> 0
         '
         'ContentPanel
         '
         Me.ContentPanel.Controls.Add(Me.DelimiterLabel)
-        Me.ContentPanel.Controls.Add(Me.DelimiterTextBox)
-        Me.ContentPanel.Controls.Add(Me.ApplyButton)
+        Me.ContentPanel.Controls.Add(Me.SQLConnectionStringTextBox)
+        Me.ContentPanel.Controls.Add(Me.SQLTestButton)
         Me.ContentPanel.Dock = CType(ConstantProvider.GetInt32(2340), System.Windows.Forms.DockStyle)
         Me.ContentPanel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2344), ConstantProvider.GetInt32(2348))
         Me.ContentPanel.Name = ResourceText.GetString(4150)
@@ -177,46 +177,46 @@ Partial Class frmOptions
         Me.DelimiterLabel.TabIndex = ConstantProvider.GetInt32(2384)
         Me.DelimiterLabel.Text = ResourceText.GetString(4224)
         '
-        'DelimiterTextBox
+        'SQLConnectionStringTextBox
         '
-        Me.DelimiterTextBox.Anchor = CType(ConstantProvider.GetInt32(2388), System.Windows.Forms.AnchorStyles)
-        Me.DelimiterTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2392), ConstantProvider.GetInt32(2396))
-        Me.DelimiterTextBox.Name = ResourceText.GetString(4281)
-        Me.DelimiterTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2400), ConstantProvider.GetInt32(2404))
-        Me.DelimiterTextBox.TabIndex = ConstantProvider.GetInt32(2408)
+        Me.SQLConnectionStringTextBox.Anchor = CType(ConstantProvider.GetInt32(2388), System.Windows.Forms.AnchorStyles)
+        Me.SQLConnectionStringTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2392), ConstantProvider.GetInt32(2396))
+        Me.SQLConnectionStringTextBox.Name = ResourceText.GetString(4281)
+        Me.SQLConnectionStringTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2400), ConstantProvider.GetInt32(2404))
+        Me.SQLConnectionStringTextBox.TabIndex = ConstantProvider.GetInt32(2408)
         '
-        'ApplyButton
+        'SQLTestButton
         '
-        Me.ApplyButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2412), ConstantProvider.GetInt32(2416))
-        Me.ApplyButton.Name = ResourceText.GetString(4326)
-        Me.ApplyButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2420), ConstantProvider.GetInt32(2424))
-        Me.ApplyButton.TabIndex = ConstantProvider.GetInt32(2428)
-        Me.ApplyButton.Text = ResourceText.GetString(4347)
-        Me.ApplyButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(2432) <> 0
+        Me.SQLTestButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2412), ConstantProvider.GetInt32(2416))
+        Me.SQLTestButton.Name = ResourceText.GetString(4326)
+        Me.SQLTestButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2420), ConstantProvider.GetInt32(2424))
+        Me.SQLTestButton.TabIndex = ConstantProvider.GetInt32(2428)
+        Me.SQLTestButton.Text = ResourceText.GetString(4347)
+        Me.SQLTestButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(2432) <> 0
         '
-        'FooterPanel
+        'PagesPanel
         '
-        Me.FooterPanel.Anchor = CType(ConstantProvider.GetInt32(2436), System.Windows.Forms.AnchorStyles)
-        Me.FooterPanel.Controls.Add(Me.FilterPanel)
-        Me.FooterPanel.Controls.Add(Me.ContentPanel)
-        Me.FooterPanel.Controls.Add(Me.PreviewPanel)
-        Me.FooterPanel.Controls.Add(Me.OptionsPanel)
-        Me.FooterPanel.Controls.Add(Me.DatePanel)
-        Me.FooterPanel.Controls.Add(Me.ButtonsPanel)
-        Me.FooterPanel.Controls.Add(Me.RightPanel)
-        Me.FooterPanel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2440), ConstantProvider.GetInt32(2444))
-        Me.FooterPanel.Name = ResourceText.GetString(4392)
-        Me.FooterPanel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2448), ConstantProvider.GetInt32(2452))
-        Me.FooterPanel.TabIndex = ConstantProvider.GetInt32(2456)
+        Me.PagesPanel.Anchor = CType(ConstantProvider.GetInt32(2436), System.Windows.Forms.AnchorStyles)
+        Me.PagesPanel.Controls.Add(Me.FilterPanel)
+        Me.PagesPanel.Controls.Add(Me.ContentPanel)
+        Me.PagesPanel.Controls.Add(Me.PreviewPanel)
+        Me.PagesPanel.Controls.Add(Me.OptionsPanel)
+        Me.PagesPanel.Controls.Add(Me.DatePanel)
+        Me.PagesPanel.Controls.Add(Me.ButtonsPanel)
+        Me.PagesPanel.Controls.Add(Me.EmailNotificationPanel)
+        Me.PagesPanel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2440), ConstantProvider.GetInt32(2444))
+        Me.PagesPanel.Name = ResourceText.GetString(4392)
+        Me.PagesPanel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2448), ConstantProvider.GetInt32(2452))
+        Me.PagesPanel.TabIndex = ConstantProvider.GetInt32(2456)
         '
         'PreviewPanel
         '
         Me.PreviewPanel.Controls.Add(Me.StartDateLabel)
-        Me.PreviewPanel.Controls.Add(Me.GroupComboBox)
+        Me.PreviewPanel.Controls.Add(Me.Rg900SerialNumberComboBox)
         Me.PreviewPanel.Controls.Add(Me.Rg900PowerLabel)
-        Me.PreviewPanel.Controls.Add(Me.LimitTextBox)
+        Me.PreviewPanel.Controls.Add(Me.Rg900PowerTextBox)
         Me.PreviewPanel.Controls.Add(Me.Rg900PowerUoMLabel)
-        Me.PreviewPanel.Controls.Add(Me.ResetButton)
+        Me.PreviewPanel.Controls.Add(Me.TestConnectionButton)
         Me.PreviewPanel.Controls.Add(Me.InfoLabel)
         Me.PreviewPanel.Controls.Add(Me.GroupLabel)
         Me.PreviewPanel.Dock = CType(ConstantProvider.GetInt32(2460), System.Windows.Forms.DockStyle)
@@ -234,14 +234,14 @@ Partial Class frmOptions
         Me.StartDateLabel.TabIndex = ConstantProvider.GetInt32(2504)
         Me.StartDateLabel.Text = ResourceText.GetString(4491)
         '
-        'GroupComboBox
+        'Rg900SerialNumberComboBox
         '
-        Me.GroupComboBox.DropDownStyle = CType(ConstantProvider.GetInt32(2508), System.Windows.Forms.ComboBoxStyle)
-        Me.GroupComboBox.FormattingEnabled = ConstantProvider.GetInt32(2512) <> 0
-        Me.GroupComboBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2516), ConstantProvider.GetInt32(2520))
-        Me.GroupComboBox.Name = ResourceText.GetString(4510)
-        Me.GroupComboBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2524), ConstantProvider.GetInt32(2528))
-        Me.GroupComboBox.TabIndex = ConstantProvider.GetInt32(2532)
+        Me.Rg900SerialNumberComboBox.DropDownStyle = CType(ConstantProvider.GetInt32(2508), System.Windows.Forms.ComboBoxStyle)
+        Me.Rg900SerialNumberComboBox.FormattingEnabled = ConstantProvider.GetInt32(2512) <> 0
+        Me.Rg900SerialNumberComboBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2516), ConstantProvider.GetInt32(2520))
+        Me.Rg900SerialNumberComboBox.Name = ResourceText.GetString(4510)
+        Me.Rg900SerialNumberComboBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2524), ConstantProvider.GetInt32(2528))
+        Me.Rg900SerialNumberComboBox.TabIndex = ConstantProvider.GetInt32(2532)
         '
         'Rg900PowerLabel
         '
@@ -252,12 +252,12 @@ Partial Class frmOptions
         Me.Rg900PowerLabel.TabIndex = ConstantProvider.GetInt32(2556)
         Me.Rg900PowerLabel.Text = ResourceText.GetString(4578)
         '
-        'LimitTextBox
+        'Rg900PowerTextBox
         '
-        Me.LimitTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2560), ConstantProvider.GetInt32(2564))
-        Me.LimitTextBox.Name = ResourceText.GetString(4591)
-        Me.LimitTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2568), ConstantProvider.GetInt32(2572))
-        Me.LimitTextBox.TabIndex = ConstantProvider.GetInt32(2576)
+        Me.Rg900PowerTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2560), ConstantProvider.GetInt32(2564))
+        Me.Rg900PowerTextBox.Name = ResourceText.GetString(4591)
+        Me.Rg900PowerTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2568), ConstantProvider.GetInt32(2572))
+        Me.Rg900PowerTextBox.TabIndex = ConstantProvider.GetInt32(2576)
         '
         'Rg900PowerUoMLabel
         '
@@ -268,14 +268,14 @@ Partial Class frmOptions
         Me.Rg900PowerUoMLabel.TabIndex = ConstantProvider.GetInt32(2600)
         Me.Rg900PowerUoMLabel.Text = ResourceText.GetString(4651)
         '
-        'ResetButton
+        'TestConnectionButton
         '
-        Me.ResetButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2604), ConstantProvider.GetInt32(2608))
-        Me.ResetButton.Name = ResourceText.GetString(4658)
-        Me.ResetButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2612), ConstantProvider.GetInt32(2616))
-        Me.ResetButton.TabIndex = ConstantProvider.GetInt32(2620)
-        Me.ResetButton.Text = ResourceText.GetString(4693)
-        Me.ResetButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(2624) <> 0
+        Me.TestConnectionButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2604), ConstantProvider.GetInt32(2608))
+        Me.TestConnectionButton.Name = ResourceText.GetString(4658)
+        Me.TestConnectionButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2612), ConstantProvider.GetInt32(2616))
+        Me.TestConnectionButton.TabIndex = ConstantProvider.GetInt32(2620)
+        Me.TestConnectionButton.Text = ResourceText.GetString(4693)
+        Me.TestConnectionButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(2624) <> 0
         '
         'InfoLabel
         '
@@ -299,10 +299,10 @@ Partial Class frmOptions
         Me.OptionsPanel.Controls.Add(Me.CurrentPasswordLabel)
         Me.OptionsPanel.Controls.Add(Me.CurrentPasswordTextBox)
         Me.OptionsPanel.Controls.Add(Me.NoteLabel)
-        Me.OptionsPanel.Controls.Add(Me.ColorTextBox)
+        Me.OptionsPanel.Controls.Add(Me.NewPasswordTextBox)
         Me.OptionsPanel.Controls.Add(Me.ColorLabel)
         Me.OptionsPanel.Controls.Add(Me.ConfirmPasswordTextBox)
-        Me.OptionsPanel.Controls.Add(Me.CloseButton)
+        Me.OptionsPanel.Controls.Add(Me.SetNewPasswordButton)
         Me.OptionsPanel.Dock = CType(ConstantProvider.GetInt32(2672), System.Windows.Forms.DockStyle)
         Me.OptionsPanel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2676), ConstantProvider.GetInt32(2680))
         Me.OptionsPanel.Name = ResourceText.GetString(4810)
@@ -337,15 +337,15 @@ Partial Class frmOptions
         Me.NoteLabel.TabIndex = ConstantProvider.GetInt32(2784)
         Me.NoteLabel.Text = ResourceText.GetString(4973)
         '
-        'ColorTextBox
+        'NewPasswordTextBox
         '
-        Me.ColorTextBox.Anchor = CType(ConstantProvider.GetInt32(2788), System.Windows.Forms.AnchorStyles)
-        Me.ColorTextBox.Font = New System.Drawing.Font(ResourceText.GetString(226), ConstantProvider.GetSingle(2792), CType(ConstantProvider.GetInt32(2796), System.Drawing.FontStyle), CType(ConstantProvider.GetInt32(2800), System.Drawing.GraphicsUnit), CByte(ConstantProvider.GetInt32(2804)))
-        Me.ColorTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2808), ConstantProvider.GetInt32(2812))
-        Me.ColorTextBox.Name = ResourceText.GetString(5000)
-        Me.ColorTextBox.PasswordChar = ChrW(ConstantProvider.GetInt32(2816))
-        Me.ColorTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2820), ConstantProvider.GetInt32(2824))
-        Me.ColorTextBox.TabIndex = ConstantProvider.GetInt32(2828)
+        Me.NewPasswordTextBox.Anchor = CType(ConstantProvider.GetInt32(2788), System.Windows.Forms.AnchorStyles)
+        Me.NewPasswordTextBox.Font = New System.Drawing.Font(ResourceText.GetString(226), ConstantProvider.GetSingle(2792), CType(ConstantProvider.GetInt32(2796), System.Drawing.FontStyle), CType(ConstantProvider.GetInt32(2800), System.Drawing.GraphicsUnit), CByte(ConstantProvider.GetInt32(2804)))
+        Me.NewPasswordTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2808), ConstantProvider.GetInt32(2812))
+        Me.NewPasswordTextBox.Name = ResourceText.GetString(5000)
+        Me.NewPasswordTextBox.PasswordChar = ChrW(ConstantProvider.GetInt32(2816))
+        Me.NewPasswordTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2820), ConstantProvider.GetInt32(2824))
+        Me.NewPasswordTextBox.TabIndex = ConstantProvider.GetInt32(2828)
         '
         'ColorLabel
         '
@@ -367,25 +367,25 @@ Partial Class frmOptions
         Me.ConfirmPasswordTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2892), ConstantProvider.GetInt32(2896))
         Me.ConfirmPasswordTextBox.TabIndex = ConstantProvider.GetInt32(2900)
         '
-        'CloseButton
+        'SetNewPasswordButton
         '
-        Me.CloseButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2904), ConstantProvider.GetInt32(2908))
-        Me.CloseButton.Name = ResourceText.GetString(5138)
-        Me.CloseButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2912), ConstantProvider.GetInt32(2916))
-        Me.CloseButton.TabIndex = ConstantProvider.GetInt32(2920)
-        Me.CloseButton.Text = ResourceText.GetString(5173)
-        Me.CloseButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(2924) <> 0
+        Me.SetNewPasswordButton.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2904), ConstantProvider.GetInt32(2908))
+        Me.SetNewPasswordButton.Name = ResourceText.GetString(5138)
+        Me.SetNewPasswordButton.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2912), ConstantProvider.GetInt32(2916))
+        Me.SetNewPasswordButton.TabIndex = ConstantProvider.GetInt32(2920)
+        Me.SetNewPasswordButton.Text = ResourceText.GetString(5173)
+        Me.SetNewPasswordButton.UseVisualStyleBackColor = ConstantProvider.GetInt32(2924) <> 0
         '
         'FilterPanel
         '
         Me.FilterPanel.Controls.Add(Me.FilterLabel)
-        Me.FilterPanel.Controls.Add(Me.CategoryComboBox)
+        Me.FilterPanel.Controls.Add(Me.FilterValueComboBox)
         Me.FilterPanel.Controls.Add(Me.KeyLabel)
-        Me.FilterPanel.Controls.Add(Me.IntervalTextBox)
+        Me.FilterPanel.Controls.Add(Me.MfrCodeTextBox)
         Me.FilterPanel.Controls.Add(Me.ValueLabel)
-        Me.FilterPanel.Controls.Add(Me.LimitTextBox2)
+        Me.FilterPanel.Controls.Add(Me.PlantCodeTextBox)
         Me.FilterPanel.Controls.Add(Me.PrefixLabel)
-        Me.FilterPanel.Controls.Add(Me.CommentTextBox)
+        Me.FilterPanel.Controls.Add(Me.StationIdTextBox)
         Me.FilterPanel.Dock = CType(ConstantProvider.GetInt32(2928), System.Windows.Forms.DockStyle)
         Me.FilterPanel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2932), ConstantProvider.GetInt32(2936))
         Me.FilterPanel.Name = ResourceText.GetString(5206)
@@ -401,14 +401,14 @@ Partial Class frmOptions
         Me.FilterLabel.TabIndex = ConstantProvider.GetInt32(2972)
         Me.FilterLabel.Text = ResourceText.GetString(5256)
         '
-        'CategoryComboBox
+        'FilterValueComboBox
         '
-        Me.CategoryComboBox.DropDownStyle = CType(ConstantProvider.GetInt32(2976), System.Windows.Forms.ComboBoxStyle)
-        Me.CategoryComboBox.FormattingEnabled = ConstantProvider.GetInt32(2980) <> 0
-        Me.CategoryComboBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2984), ConstantProvider.GetInt32(2988))
-        Me.CategoryComboBox.Name = ResourceText.GetString(5283)
-        Me.CategoryComboBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2992), ConstantProvider.GetInt32(2996))
-        Me.CategoryComboBox.TabIndex = ConstantProvider.GetInt32(3000)
+        Me.FilterValueComboBox.DropDownStyle = CType(ConstantProvider.GetInt32(2976), System.Windows.Forms.ComboBoxStyle)
+        Me.FilterValueComboBox.FormattingEnabled = ConstantProvider.GetInt32(2980) <> 0
+        Me.FilterValueComboBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(2984), ConstantProvider.GetInt32(2988))
+        Me.FilterValueComboBox.Name = ResourceText.GetString(5283)
+        Me.FilterValueComboBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(2992), ConstantProvider.GetInt32(2996))
+        Me.FilterValueComboBox.TabIndex = ConstantProvider.GetInt32(3000)
         '
         'KeyLabel
         '
@@ -419,14 +419,14 @@ Partial Class frmOptions
         Me.KeyLabel.TabIndex = ConstantProvider.GetInt32(3024)
         Me.KeyLabel.Text = ResourceText.GetString(5333)
         '
-        'IntervalTextBox
+        'MfrCodeTextBox
         '
-        Me.IntervalTextBox.Anchor = CType(ConstantProvider.GetInt32(3028), System.Windows.Forms.AnchorStyles)
-        Me.IntervalTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3032), ConstantProvider.GetInt32(3036))
-        Me.IntervalTextBox.Name = ResourceText.GetString(5352)
-        Me.IntervalTextBox.ReadOnly = ConstantProvider.GetInt32(3040) <> 0
-        Me.IntervalTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3044), ConstantProvider.GetInt32(3048))
-        Me.IntervalTextBox.TabIndex = ConstantProvider.GetInt32(3052)
+        Me.MfrCodeTextBox.Anchor = CType(ConstantProvider.GetInt32(3028), System.Windows.Forms.AnchorStyles)
+        Me.MfrCodeTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3032), ConstantProvider.GetInt32(3036))
+        Me.MfrCodeTextBox.Name = ResourceText.GetString(5352)
+        Me.MfrCodeTextBox.ReadOnly = ConstantProvider.GetInt32(3040) <> 0
+        Me.MfrCodeTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3044), ConstantProvider.GetInt32(3048))
+        Me.MfrCodeTextBox.TabIndex = ConstantProvider.GetInt32(3052)
         '
         'ValueLabel
         '
@@ -437,13 +437,13 @@ Partial Class frmOptions
         Me.ValueLabel.TabIndex = ConstantProvider.GetInt32(3076)
         Me.ValueLabel.Text = ResourceText.GetString(5398)
         '
-        'LimitTextBox2
+        'PlantCodeTextBox
         '
-        Me.LimitTextBox2.Anchor = CType(ConstantProvider.GetInt32(3080), System.Windows.Forms.AnchorStyles)
-        Me.LimitTextBox2.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3084), ConstantProvider.GetInt32(3088))
-        Me.LimitTextBox2.Name = ResourceText.GetString(5421)
-        Me.LimitTextBox2.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3092), ConstantProvider.GetInt32(3096))
-        Me.LimitTextBox2.TabIndex = ConstantProvider.GetInt32(3100)
+        Me.PlantCodeTextBox.Anchor = CType(ConstantProvider.GetInt32(3080), System.Windows.Forms.AnchorStyles)
+        Me.PlantCodeTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3084), ConstantProvider.GetInt32(3088))
+        Me.PlantCodeTextBox.Name = ResourceText.GetString(5421)
+        Me.PlantCodeTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3092), ConstantProvider.GetInt32(3096))
+        Me.PlantCodeTextBox.TabIndex = ConstantProvider.GetInt32(3100)
         '
         'PrefixLabel
         '
@@ -454,22 +454,22 @@ Partial Class frmOptions
         Me.PrefixLabel.TabIndex = ConstantProvider.GetInt32(3124)
         Me.PrefixLabel.Text = ResourceText.GetString(5471)
         '
-        'CommentTextBox
+        'StationIdTextBox
         '
-        Me.CommentTextBox.Anchor = CType(ConstantProvider.GetInt32(3128), System.Windows.Forms.AnchorStyles)
-        Me.CommentTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3132), ConstantProvider.GetInt32(3136))
-        Me.CommentTextBox.Name = ResourceText.GetString(5496)
-        Me.CommentTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3140), ConstantProvider.GetInt32(3144))
-        Me.CommentTextBox.TabIndex = ConstantProvider.GetInt32(3148)
+        Me.StationIdTextBox.Anchor = CType(ConstantProvider.GetInt32(3128), System.Windows.Forms.AnchorStyles)
+        Me.StationIdTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3132), ConstantProvider.GetInt32(3136))
+        Me.StationIdTextBox.Name = ResourceText.GetString(5496)
+        Me.StationIdTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3140), ConstantProvider.GetInt32(3144))
+        Me.StationIdTextBox.TabIndex = ConstantProvider.GetInt32(3148)
         '
         'DatePanel
         '
         Me.DatePanel.Controls.Add(Me.ModeLabel)
-        Me.DatePanel.Controls.Add(Me.DueDatePicker)
+        Me.DatePanel.Controls.Add(Me.Shift1StartTimePicker)
         Me.DatePanel.Controls.Add(Me.CategoryLabel)
-        Me.DatePanel.Controls.Add(Me.EndDatePicker)
+        Me.DatePanel.Controls.Add(Me.Shift2StartTimePicker)
         Me.DatePanel.Controls.Add(Me.EndDateLabel)
-        Me.DatePanel.Controls.Add(Me.StartDatePicker)
+        Me.DatePanel.Controls.Add(Me.Shift3StartTimePicker)
         Me.DatePanel.Dock = CType(ConstantProvider.GetInt32(3152), System.Windows.Forms.DockStyle)
         Me.DatePanel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3156), ConstantProvider.GetInt32(3160))
         Me.DatePanel.Name = ResourceText.GetString(5521)
@@ -485,15 +485,15 @@ Partial Class frmOptions
         Me.ModeLabel.TabIndex = ConstantProvider.GetInt32(3196)
         Me.ModeLabel.Text = ResourceText.GetString(5577)
         '
-        'DueDatePicker
+        'Shift1StartTimePicker
         '
-        Me.DueDatePicker.Format = CType(ConstantProvider.GetInt32(3200), System.Windows.Forms.DateTimePickerFormat)
-        Me.DueDatePicker.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3204), ConstantProvider.GetInt32(3208))
-        Me.DueDatePicker.Name = ResourceText.GetString(5606)
-        Me.DueDatePicker.ShowCheckBox = ConstantProvider.GetInt32(3212) <> 0
-        Me.DueDatePicker.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3216), ConstantProvider.GetInt32(3220))
-        Me.DueDatePicker.TabIndex = ConstantProvider.GetInt32(3224)
-        Me.DueDatePicker.Value = New Date(ConstantProvider.GetInt32(3228), ConstantProvider.GetInt32(3232), ConstantProvider.GetInt32(3236), ConstantProvider.GetInt32(3240), ConstantProvider.GetInt32(3244), ConstantProvider.GetInt32(3248), ConstantProvider.GetInt32(3252))
+        Me.Shift1StartTimePicker.Format = CType(ConstantProvider.GetInt32(3200), System.Windows.Forms.DateTimePickerFormat)
+        Me.Shift1StartTimePicker.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3204), ConstantProvider.GetInt32(3208))
+        Me.Shift1StartTimePicker.Name = ResourceText.GetString(5606)
+        Me.Shift1StartTimePicker.ShowCheckBox = ConstantProvider.GetInt32(3212) <> 0
+        Me.Shift1StartTimePicker.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3216), ConstantProvider.GetInt32(3220))
+        Me.Shift1StartTimePicker.TabIndex = ConstantProvider.GetInt32(3224)
+        Me.Shift1StartTimePicker.Value = New Date(ConstantProvider.GetInt32(3228), ConstantProvider.GetInt32(3232), ConstantProvider.GetInt32(3236), ConstantProvider.GetInt32(3240), ConstantProvider.GetInt32(3244), ConstantProvider.GetInt32(3248), ConstantProvider.GetInt32(3252))
         '
         'CategoryLabel
         '
@@ -504,15 +504,15 @@ Partial Class frmOptions
         Me.CategoryLabel.TabIndex = ConstantProvider.GetInt32(3276)
         Me.CategoryLabel.Text = ResourceText.GetString(5680)
         '
-        'EndDatePicker
+        'Shift2StartTimePicker
         '
-        Me.EndDatePicker.Format = CType(ConstantProvider.GetInt32(3280), System.Windows.Forms.DateTimePickerFormat)
-        Me.EndDatePicker.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3284), ConstantProvider.GetInt32(3288))
-        Me.EndDatePicker.Name = ResourceText.GetString(5709)
-        Me.EndDatePicker.ShowCheckBox = ConstantProvider.GetInt32(3292) <> 0
-        Me.EndDatePicker.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3296), ConstantProvider.GetInt32(3300))
-        Me.EndDatePicker.TabIndex = ConstantProvider.GetInt32(3304)
-        Me.EndDatePicker.Value = New Date(ConstantProvider.GetInt32(3308), ConstantProvider.GetInt32(3312), ConstantProvider.GetInt32(3316), ConstantProvider.GetInt32(3320), ConstantProvider.GetInt32(3324), ConstantProvider.GetInt32(3328), ConstantProvider.GetInt32(3332))
+        Me.Shift2StartTimePicker.Format = CType(ConstantProvider.GetInt32(3280), System.Windows.Forms.DateTimePickerFormat)
+        Me.Shift2StartTimePicker.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3284), ConstantProvider.GetInt32(3288))
+        Me.Shift2StartTimePicker.Name = ResourceText.GetString(5709)
+        Me.Shift2StartTimePicker.ShowCheckBox = ConstantProvider.GetInt32(3292) <> 0
+        Me.Shift2StartTimePicker.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3296), ConstantProvider.GetInt32(3300))
+        Me.Shift2StartTimePicker.TabIndex = ConstantProvider.GetInt32(3304)
+        Me.Shift2StartTimePicker.Value = New Date(ConstantProvider.GetInt32(3308), ConstantProvider.GetInt32(3312), ConstantProvider.GetInt32(3316), ConstantProvider.GetInt32(3320), ConstantProvider.GetInt32(3324), ConstantProvider.GetInt32(3328), ConstantProvider.GetInt32(3332))
         '
         'EndDateLabel
         '
@@ -523,22 +523,22 @@ Partial Class frmOptions
         Me.EndDateLabel.TabIndex = ConstantProvider.GetInt32(3356)
         Me.EndDateLabel.Text = ResourceText.GetString(5783)
         '
-        'StartDatePicker
+        'Shift3StartTimePicker
         '
-        Me.StartDatePicker.Format = CType(ConstantProvider.GetInt32(3360), System.Windows.Forms.DateTimePickerFormat)
-        Me.StartDatePicker.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3364), ConstantProvider.GetInt32(3368))
-        Me.StartDatePicker.Name = ResourceText.GetString(5812)
-        Me.StartDatePicker.ShowCheckBox = ConstantProvider.GetInt32(3372) <> 0
-        Me.StartDatePicker.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3376), ConstantProvider.GetInt32(3380))
-        Me.StartDatePicker.TabIndex = ConstantProvider.GetInt32(3384)
-        Me.StartDatePicker.Value = New Date(ConstantProvider.GetInt32(3388), ConstantProvider.GetInt32(3392), ConstantProvider.GetInt32(3396), ConstantProvider.GetInt32(3400), ConstantProvider.GetInt32(3404), ConstantProvider.GetInt32(3408), ConstantProvider.GetInt32(3412))
+        Me.Shift3StartTimePicker.Format = CType(ConstantProvider.GetInt32(3360), System.Windows.Forms.DateTimePickerFormat)
+        Me.Shift3StartTimePicker.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3364), ConstantProvider.GetInt32(3368))
+        Me.Shift3StartTimePicker.Name = ResourceText.GetString(5812)
+        Me.Shift3StartTimePicker.ShowCheckBox = ConstantProvider.GetInt32(3372) <> 0
+        Me.Shift3StartTimePicker.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3376), ConstantProvider.GetInt32(3380))
+        Me.Shift3StartTimePicker.TabIndex = ConstantProvider.GetInt32(3384)
+        Me.Shift3StartTimePicker.Value = New Date(ConstantProvider.GetInt32(3388), ConstantProvider.GetInt32(3392), ConstantProvider.GetInt32(3396), ConstantProvider.GetInt32(3400), ConstantProvider.GetInt32(3404), ConstantProvider.GetInt32(3408), ConstantProvider.GetInt32(3412))
         '
         'ButtonsPanel
         '
         Me.ButtonsPanel.Controls.Add(Me.ReportDateLabel)
-        Me.ButtonsPanel.Controls.Add(Me.NameTextBox)
+        Me.ButtonsPanel.Controls.Add(Me.HostIPAdrsTextBox)
         Me.ButtonsPanel.Controls.Add(Me.SearchLabel)
-        Me.ButtonsPanel.Controls.Add(Me.EmailTextBox)
+        Me.ButtonsPanel.Controls.Add(Me.StationNameTextBox)
         Me.ButtonsPanel.Dock = CType(ConstantProvider.GetInt32(3416), System.Windows.Forms.DockStyle)
         Me.ButtonsPanel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3420), ConstantProvider.GetInt32(3424))
         Me.ButtonsPanel.Name = ResourceText.GetString(5849)
@@ -554,13 +554,13 @@ Partial Class frmOptions
         Me.ReportDateLabel.TabIndex = ConstantProvider.GetInt32(3460)
         Me.ReportDateLabel.Text = ResourceText.GetString(5897)
         '
-        'NameTextBox
+        'HostIPAdrsTextBox
         '
-        Me.NameTextBox.Anchor = CType(ConstantProvider.GetInt32(3464), System.Windows.Forms.AnchorStyles)
-        Me.NameTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3468), ConstantProvider.GetInt32(3472))
-        Me.NameTextBox.Name = ResourceText.GetString(5930)
-        Me.NameTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3476), ConstantProvider.GetInt32(3480))
-        Me.NameTextBox.TabIndex = ConstantProvider.GetInt32(3484)
+        Me.HostIPAdrsTextBox.Anchor = CType(ConstantProvider.GetInt32(3464), System.Windows.Forms.AnchorStyles)
+        Me.HostIPAdrsTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3468), ConstantProvider.GetInt32(3472))
+        Me.HostIPAdrsTextBox.Name = ResourceText.GetString(5930)
+        Me.HostIPAdrsTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3476), ConstantProvider.GetInt32(3480))
+        Me.HostIPAdrsTextBox.TabIndex = ConstantProvider.GetInt32(3484)
         '
         'SearchLabel
         '
@@ -571,31 +571,31 @@ Partial Class frmOptions
         Me.SearchLabel.TabIndex = ConstantProvider.GetInt32(3508)
         Me.SearchLabel.Text = ResourceText.GetString(5986)
         '
-        'EmailTextBox
+        'StationNameTextBox
         '
-        Me.EmailTextBox.Anchor = CType(ConstantProvider.GetInt32(3512), System.Windows.Forms.AnchorStyles)
-        Me.EmailTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3516), ConstantProvider.GetInt32(3520))
-        Me.EmailTextBox.Name = ResourceText.GetString(6015)
-        Me.EmailTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3524), ConstantProvider.GetInt32(3528))
-        Me.EmailTextBox.TabIndex = ConstantProvider.GetInt32(3532)
+        Me.StationNameTextBox.Anchor = CType(ConstantProvider.GetInt32(3512), System.Windows.Forms.AnchorStyles)
+        Me.StationNameTextBox.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3516), ConstantProvider.GetInt32(3520))
+        Me.StationNameTextBox.Name = ResourceText.GetString(6015)
+        Me.StationNameTextBox.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3524), ConstantProvider.GetInt32(3528))
+        Me.StationNameTextBox.TabIndex = ConstantProvider.GetInt32(3532)
         '
-        'RightPanel
+        'EmailNotificationPanel
         '
-        Me.RightPanel.Controls.Add(Me.EnableTagsCheckBox)
-        Me.RightPanel.Controls.Add(Me.TagPrefixLabel)
-        Me.RightPanel.Controls.Add(Me.TagPrefixTextBox)
-        Me.RightPanel.Controls.Add(Me.TagSuffixLabel)
-        Me.RightPanel.Controls.Add(Me.TagSuffixTextBox)
-        Me.RightPanel.Controls.Add(Me.FolderLabel)
-        Me.RightPanel.Controls.Add(Me.FolderTextBox)
-        Me.RightPanel.Controls.Add(Me.ExtensionLabel)
-        Me.RightPanel.Controls.Add(Me.ExtensionTextBox)
-        Me.RightPanel.Controls.Add(Me.BrowseButton)
-        Me.RightPanel.Dock = CType(ConstantProvider.GetInt32(3536), System.Windows.Forms.DockStyle)
-        Me.RightPanel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3540), ConstantProvider.GetInt32(3544))
-        Me.RightPanel.Name = ResourceText.GetString(6044)
-        Me.RightPanel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3548), ConstantProvider.GetInt32(3552))
-        Me.RightPanel.TabIndex = ConstantProvider.GetInt32(3556)
+        Me.EmailNotificationPanel.Controls.Add(Me.EnableTagsCheckBox)
+        Me.EmailNotificationPanel.Controls.Add(Me.TagPrefixLabel)
+        Me.EmailNotificationPanel.Controls.Add(Me.TagPrefixTextBox)
+        Me.EmailNotificationPanel.Controls.Add(Me.TagSuffixLabel)
+        Me.EmailNotificationPanel.Controls.Add(Me.TagSuffixTextBox)
+        Me.EmailNotificationPanel.Controls.Add(Me.FolderLabel)
+        Me.EmailNotificationPanel.Controls.Add(Me.FolderTextBox)
+        Me.EmailNotificationPanel.Controls.Add(Me.ExtensionLabel)
+        Me.EmailNotificationPanel.Controls.Add(Me.ExtensionTextBox)
+        Me.EmailNotificationPanel.Controls.Add(Me.BrowseButton)
+        Me.EmailNotificationPanel.Dock = CType(ConstantProvider.GetInt32(3536), System.Windows.Forms.DockStyle)
+        Me.EmailNotificationPanel.Location = New System.Drawing.Point(ConstantProvider.GetInt32(3540), ConstantProvider.GetInt32(3544))
+        Me.EmailNotificationPanel.Name = ResourceText.GetString(6044)
+        Me.EmailNotificationPanel.Size = New System.Drawing.Size(ConstantProvider.GetInt32(3548), ConstantProvider.GetInt32(3552))
+        Me.EmailNotificationPanel.TabIndex = ConstantProvider.GetInt32(3556)
         '
         'EnableTagsCheckBox
         '
@@ -683,16 +683,16 @@ Partial Class frmOptions
         '
         'frmOptions
         '
-        Me.AcceptButton = Me.ApplyButton2
+        Me.AcceptButton = Me.OkButton
         Me.AutoScaleMode = CType(ConstantProvider.GetInt32(3792), System.Windows.Forms.AutoScaleMode)
-        MyBase.CancelButton = Me.CancelButton
+        MyBase.CancelButton = Me.CancelOptionsButton
         Me.ClientSize = New System.Drawing.Size(ConstantProvider.GetInt32(3796), ConstantProvider.GetInt32(3800))
         Me.Controls.Add(Me.OptionsTree)
         Me.Controls.Add(Me.HeaderLabel)
-        Me.Controls.Add(Me.FooterPanel)
+        Me.Controls.Add(Me.PagesPanel)
         Me.Controls.Add(Me.SubtitleLabel)
-        Me.Controls.Add(Me.ApplyButton2)
-        Me.Controls.Add(Me.CancelButton)
+        Me.Controls.Add(Me.OkButton)
+        Me.Controls.Add(Me.CancelOptionsButton)
         Me.FormBorderStyle = CType(ConstantProvider.GetInt32(3804), System.Windows.Forms.FormBorderStyle)
         Me.Icon = CType(resources.GetObject(ResourceText.GetString(1983)), System.Drawing.Icon)
         Me.MaximizeBox = ConstantProvider.GetInt32(3808) <> 0
@@ -703,7 +703,7 @@ Partial Class frmOptions
         Me.Text = ResourceText.GetString(6606)
         Me.ContentPanel.ResumeLayout(ConstantProvider.GetInt32(3824) <> 0)
         Me.ContentPanel.PerformLayout()
-        Me.FooterPanel.ResumeLayout(ConstantProvider.GetInt32(3828) <> 0)
+        Me.PagesPanel.ResumeLayout(ConstantProvider.GetInt32(3828) <> 0)
         Me.PreviewPanel.ResumeLayout(ConstantProvider.GetInt32(3832) <> 0)
         Me.PreviewPanel.PerformLayout()
         Me.OptionsPanel.ResumeLayout(ConstantProvider.GetInt32(3836) <> 0)
@@ -714,8 +714,8 @@ Partial Class frmOptions
         Me.DatePanel.PerformLayout()
         Me.ButtonsPanel.ResumeLayout(ConstantProvider.GetInt32(3848) <> 0)
         Me.ButtonsPanel.PerformLayout()
-        Me.RightPanel.ResumeLayout(ConstantProvider.GetInt32(3852) <> 0)
-        Me.RightPanel.PerformLayout()
+        Me.EmailNotificationPanel.ResumeLayout(ConstantProvider.GetInt32(3852) <> 0)
+        Me.EmailNotificationPanel.PerformLayout()
         Me.ResumeLayout(ConstantProvider.GetInt32(3856) <> 0)
 
     End Sub

@@ -78,11 +78,11 @@ Partial Public Class frmOptions
 
     Private _validator As RenleTro.Windows.Forms.FormValidator
 
-    Private _errorMessage As String = ""
+    Private _testedConnectionString As String = ""
 
     ''' <summary>
     ''' Builds the dialog around an existing reader control and chooses view-only mode.
-    ''' InitializeComponent must run first, because the lines after it use ResetButton.
+    ''' InitializeComponent must run first, because the lines after it use TestConnectionButton.
     ''' </summary>
     Public Sub New(ReaderCtrl As M5eControl, ViewOnly As Boolean)
 
@@ -96,8 +96,8 @@ Partial Public Class frmOptions
         _isReadOnly = ViewOnly
 
         ' Visibility follows the saved ViewOnlyMode setting, not the ViewOnly argument, so a
-        ' caller passing True still sees Reset when the setting is 0.
-        ResetButton.Visible = Not (My.Settings.ViewOnlyMode <> 0)
+        ' caller passing True still sees the test connection button when the setting is 0.
+        TestConnectionButton.Visible = Not (My.Settings.ViewOnlyMode <> 0)
 
     End Sub
 
