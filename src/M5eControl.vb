@@ -1539,7 +1539,7 @@ Public Class M5eControl
                                  mTagDataToWrite)
 
         CALVENEX = TryCast(TA.EPCData, CALVENEX96)
-        IsCALVENEXTag = (CALVENEX Is Nothing) = False
+        IsCALVENEXTag = CALVENEX IsNot Nothing
 
         ' A new write only goes onto a tag whose EPC does not already decode as CALVENEX96, and a
         ' rewrite only goes onto a tag whose EPC does. Either rejection marks the record
@@ -1703,7 +1703,7 @@ Public Class M5eControl
 
             '------------------------------------------------------------ 
             CALVENEX = TryCast(Target_EPCEnc, CALVENEX96)
-            IsCALVENEXTag = (CALVENEX Is Nothing) = False
+            IsCALVENEXTag = CALVENEX IsNot Nothing
             If IsCALVENEXTag AndAlso Not mTagRewrite Then
                 ErrorMessage = "Unrecognized tag."
                 Return True

@@ -112,7 +112,7 @@ Partial Public Class frmMain
             Dim sMsg As String
             Dim sActivity As String = If(_runMode = RunModes.TagInitialization, RMT_TagInit, RMT_ReadTags)
             sMsg = MsgbConfirmAppClose & sActivity
-            Dim result As DialogResult = MessageBox.Show(sMsg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(sMsg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             ' Idle never reaches this point because of the check above.
             Select Case _runMode
@@ -255,7 +255,7 @@ Partial Public Class frmMain
                 ' The description is shown even when the item is then rejected for status 0.
                 SetLabel(DescriptionLabel, recItem.Description)
                 If bytStatus = 0 Then
-                    Dim result As DialogResult = MessageBox.Show("", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    MessageBox.Show("", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return False
                 End If
                 ' Only a non-zero status reaches the tag manager.

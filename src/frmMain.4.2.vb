@@ -101,7 +101,7 @@ Partial Public Class frmMain
             _currentCount = _currentCount + 1
 
             If Not _isRewriteMode Then
-                Dim nextTag As RenleTro.CabineTRACK.CALVENEX.CALVENEX96 = _tagManager.NextTag
+                _tagManager.NextTag()
             End If
 
             ResultValueLabel.Text = ""
@@ -121,7 +121,7 @@ Partial Public Class frmMain
                 Case WriteTagRecord.TagStatus.FailedVerification
 
                     If Not _isRewriteMode Then
-                        Dim nextTag As RenleTro.CabineTRACK.CALVENEX.CALVENEX96 = _tagManager.NextTag
+                        _tagManager.NextTag()
                     End If
                     RefreshTagDisplay()
             End Select
@@ -138,7 +138,7 @@ Partial Public Class frmMain
         ' The run ends only once successful writes reach the requested count. Failed writes leave
         ' _currentCount unchanged, so the run continues until enough tags succeed. While _tagCount
         ' is 0, no run is ended here.
-        If (_tagCount > 0) And ((_currentCount < _tagCount) = False) Then
+        If (_tagCount > 0) And (_currentCount >= _tagCount) Then
 
             StopTagInitialization(True)
 
@@ -212,7 +212,7 @@ Partial Public Class frmMain
         End If
 
         ' The second argument is True whenever a run or a read is in progress.
-        Using optionsForm As New frmOptions(_reader, (_runMode = RunModes.Idle) = False)
+        Using optionsForm As New frmOptions(_reader, _runMode <> RunModes.Idle)
             Dim oldFilterValue As Byte
             Dim oldHostPort As String
             ' Settings are captured before the dialog so changes made in it can be detected

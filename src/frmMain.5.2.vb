@@ -31,8 +31,8 @@ Partial Public Class frmMain
         observation.Location = Nothing
         observation.LocationCode = Nothing
         observation.ObsType = obsType
-        observation.ReaderId = CInt(My.Settings.CALVENEX96_StationId)
-        observation.Antenna = CInt(My.Settings.RG900_Antenna)
+        observation.ReaderId = My.Settings.CALVENEX96_StationId
+        observation.Antenna = My.Settings.RG900_Antenna
         providers.AddTagData(observation, tag)
         observation.DefectCode = Nothing
         observation.UserId = Nothing
@@ -43,9 +43,8 @@ Partial Public Class frmMain
     End Sub 'SendObservation
 
     Private Sub UpdateShiftStatus()
-        Dim tmpStr As String = String.Format("Items Processed: {0}   Shift: {1}", _
+        CurrentShiftLabel.Text = String.Format("Items Processed: {0}   Shift: {1}", _
             _shiftManager.ReadCount.ToString(), _shiftManager.ShiftId)
-        CurrentShiftLabel.Text = tmpStr
     End Sub 'UpdateShiftStatus
 
     Private Sub RefreshTagDisplay()

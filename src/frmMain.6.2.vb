@@ -175,9 +175,9 @@ Partial Public Class frmMain
         ' other's run mode.
         Me.TagInitStartStopButton.Enabled = (Me._runMode <> RunModes.ReadTags AndAlso Me.IsReaderAvailable AndAlso Me._formValidator.IsValid)
         ' Inputs can be edited only while Idle.
-        Me.ItemNumberTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
-        Me.CommentTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
-        Me.QuantityTextBox.ReadOnly = ((Me._runMode = RunModes.Idle) = False)
+        Me.ItemNumberTextBox.ReadOnly = (Me._runMode <> RunModes.Idle)
+        Me.CommentTextBox.ReadOnly = (Me._runMode <> RunModes.Idle)
+        Me.QuantityTextBox.ReadOnly = (Me._runMode <> RunModes.Idle)
         Me.WriteTagButton.Enabled = (Me._runMode = RunModes.Idle AndAlso Not Me._isRunning)
         Me.ReadTagsStartStopButton.Text = If((Me._runMode = RunModes.ReadTags), frmMain.ScanStop, frmMain.ScanStart)
         Me.ReadTagsStartStopButton.Enabled = (Me._runMode <> RunModes.TagInitialization AndAlso Me.IsReaderAvailable)

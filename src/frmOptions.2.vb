@@ -13,7 +13,7 @@ Partial Public Class frmOptions
         Dim devices As List(Of RenleTro.FTDI.FTDI.DeviceInfo)
         Dim ctl As System.Windows.Forms.Control
         For Each ctl In Me.PagesPanel.Controls
-            ctl.Enabled = (Me._isReadOnly = False)
+            ctl.Enabled = Not Me._isReadOnly
             ctl.Hide()
         Next
 
@@ -39,7 +39,7 @@ Partial Public Class frmOptions
         Me.FilterValueComboBox.Items.Clear()
         For Each fv As CALVENEX.FilterValues In [Enum].GetValues(GetType(CALVENEX.FilterValues))
             If Not String.Equals(fv.ToString(), "bank_select_active") Then
-                Dim index As Integer = Me.FilterValueComboBox.Items.Add(String.Format("{0:D}", fv))
+                Me.FilterValueComboBox.Items.Add(String.Format("{0:D}", fv))
             End If
         Next
 
@@ -61,10 +61,10 @@ Partial Public Class frmOptions
                 Me.NewPasswordTextBox.Text = Nothing
                 Me.ConfirmPasswordTextBox.Text = Nothing
             Else
-                Dim result As System.Windows.Forms.DialogResult = MessageBox.Show("", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show("", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
         Else
-            Dim messageResult As System.Windows.Forms.DialogResult = MessageBox.Show("", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show("", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
 
