@@ -1658,7 +1658,7 @@ Public Class M5eControl
             Dim Status As Boolean = False
 
             Status = mMercuryComm.GetTagsWithSerializedTID(TagCount, _
-                                                           500)
+                                                           DEFAULT_TAGID_TIME_OUT_MS)
             If Not Status Then
                 ErrorMessage = "Unable to detect how many tags are in tha antenna field."
                 Return False
