@@ -49,7 +49,7 @@ Partial Public Class frmMain
         End If
 
         NextTagIdValueLabel.Text = Nothing
-        If _isRunning Then
+        If _isScanning Then
             _reader.StopWriteTag()
             SetScanning(False)
         End If

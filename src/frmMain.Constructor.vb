@@ -9,7 +9,7 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private _hostControl As HostControl
-    Private _isRunning As Boolean
+    Private _isScanning As Boolean
     Private _comment As String
     Private _tagCount As Integer
     Private _isRewriteMode As Boolean

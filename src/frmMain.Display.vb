@@ -112,7 +112,7 @@ Partial Public Class frmMain
         Me._hostControl.BeginControl((Me._runMode = RunModes.ReadTags), False, Me._reader.IsConnected)
     End Sub
 
-    Private Sub RefreshReaderStatus()
+    Private Sub RefreshHostStatus()
         Dim bEnabled As Boolean = False
         Dim status As String
         Dim iHostLogLevel As Integer = 0
@@ -142,15 +142,15 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub SetScanning(ByVal scanning As Boolean)
-        Me._isRunning = scanning
-        If Me._isRunning Then
+        Me._isScanning = scanning
+        If Me._isScanning Then
             ' WriteTagButton is disabled while scanning. Remember whether it had focus so focus can
             ' be returned when scanning stops.
             Me.WriteTagButton.Tag = If(Me.WriteTagButton.Focused, "Focused", "")
         ElseIf Me.WriteTagButton.Tag.ToString() = "Focused" Then
             Me.WriteTagButton.Focus()
         End If
-        Me.Cursor = If(Me._isRunning, Cursors.WaitCursor, Cursors.Default)
+        Me.Cursor = If(Me._isScanning, Cursors.WaitCursor, Cursors.Default)
         Me.UpdateControlStates()
     End Sub
 
@@ -178,7 +178,7 @@ Partial Public Class frmMain
         Me.ItemNumberTextBox.ReadOnly = (Me._runMode <> RunModes.Idle)
         Me.CommentTextBox.ReadOnly = (Me._runMode <> RunModes.Idle)
         Me.QuantityTextBox.ReadOnly = (Me._runMode <> RunModes.Idle)
-        Me.WriteTagButton.Enabled = (Me._runMode = RunModes.Idle AndAlso Not Me._isRunning)
+        Me.WriteTagButton.Enabled = (Me._runMode = RunModes.Idle AndAlso Not Me._isScanning)
         Me.ReadTagsStartStopButton.Text = If((Me._runMode = RunModes.ReadTags), frmMain.ScanStop, frmMain.ScanStart)
         Me.ReadTagsStartStopButton.Enabled = (Me._runMode <> RunModes.TagInitialization AndAlso Me.IsReaderAvailable)
     End Sub

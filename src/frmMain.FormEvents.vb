@@ -49,7 +49,7 @@ Partial Public Class frmMain
         SetLabel(DescriptionLabel, Nothing)
         UpdateControlStates()
         RefreshReaderInfo()
-        RefreshReaderStatus()
+        RefreshHostStatus()
 
         ' Closing and tab switching are blocked whenever this is not Idle.
         _runMode = RunModes.Idle
@@ -218,12 +218,12 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        ' The pending tag is shown only in initialization mode and only between runs.
+        ' The pending tag is written only in initialization mode, and only while no write is pending.
         If _runMode <> RunModes.TagInitialization Then
             Exit Sub
         End If
 
-        If _isRunning Then
+        If _isScanning Then
             Exit Sub
         End If
 

@@ -81,15 +81,15 @@ Partial Public Class frmMain
     ''' </summary>
     ''' <param name="t_txtbox">A text box object.</param>
     Private Shared Sub ConfigureTextBox(ByVal t_txtbox As System.Windows.Forms.TextBox)
-        Const USE_ACCEESIBLE As Boolean = True
+        Const READ_ONLY As Boolean = True
 
         t_txtbox.SelectAll()
         ' Clearing ReadOnly first makes BackColor report the normal editable color, not the
         ' read-only gray, so that color can be captured.
-        t_txtbox.ReadOnly = Not USE_ACCEESIBLE
+        t_txtbox.ReadOnly = Not READ_ONLY
 
         Dim background As Color = t_txtbox.BackColor
-        t_txtbox.ReadOnly = USE_ACCEESIBLE
+        t_txtbox.ReadOnly = READ_ONLY
         ' Setting ReadOnly back on switches to the read-only gray, so the captured color is
         ' reapplied explicitly.
         t_txtbox.BackColor = background

@@ -125,7 +125,7 @@ Partial Public Class frmMain
                 BeginInvoke(New HostControl.ConnectionStatusChangedDelegate( _
                                                                 AddressOf OnHostConnectionChanged), sender, connected)
             Else
-                RefreshReaderStatus()
+                RefreshHostStatus()
             End If
         Catch ex As Exception
             logger.Log(LogLevel.Error, "WebService Update Error: {0}", ex)
@@ -138,7 +138,7 @@ Partial Public Class frmMain
                 BeginInvoke(New HostControl.TagObservationSentDelegate(AddressOf OnTagObservationSent), sender, _
                             observationId)
             Else
-                RefreshReaderStatus()
+                RefreshHostStatus()
             End If
         Catch ex As Exception
             logger.Log(LogLevel.Error, "WebService Status Error: {0}", ex)
@@ -151,7 +151,7 @@ Partial Public Class frmMain
                 BeginInvoke(New HostControl.TagObservationStoredDelegate(AddressOf OnTagObservationStored), _
                             sender, observationId)
             Else
-                RefreshReaderStatus()
+                RefreshHostStatus()
             End If
         Catch ex As Exception
             logger.Log(LogLevel.Error, "WebService Stored Status Error: {0}", ex)
@@ -179,9 +179,9 @@ Partial Public Class frmMain
             If InvokeRequired Then
                 BeginInvoke(New M5eControl.StatusChangeDelegate(AddressOf OnReaderStatusChanged), msg, val)
             Else
-                ' While running, the reader returning to IDLE is handled like a write that
+                ' While scanning, the reader returning to IDLE is handled like a write that
                 ' finished with an empty tag and no error.
-                If _isRunning = True And (val = M5eControl.CtrlState.IDLE) Then
+                If _isScanning = True And (val = M5eControl.CtrlState.IDLE) Then
                     HandleTagRecord(New WriteTagRecord("", WriteTagRecord.TagError.NoTagError))
                 End If
                 CheckControlState()
@@ -222,11 +222,11 @@ Partial Public Class frmMain
             If InvokeRequired Then
                 BeginInvoke(New M5eControl.TagWriteResponseDelegate(AddressOf OnTagWriteResponse), sender, e)
             Else
-                ' Write results are handled only in tag initialization mode while running. In every
+                ' Write results are handled only in tag initialization mode while scanning. In every
                 ' other case they are dropped.
                 Select Case _runMode
                     Case RunModes.TagInitialization
-                        If _isRunning = True Then
+                        If _isScanning = True Then
                             HandleTagRecord(e)
                         End If
 
